@@ -1,0 +1,4 @@
+Partial Class pcAttackSecondary
+    Inherits _4eClassCreator.pcAttackPrimary
+
+End Class

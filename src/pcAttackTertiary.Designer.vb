@@ -1,0 +1,4 @@
+Partial Class pcAttackTertiary
+    Inherits _4eClassCreator.pcAttackPrimary
+
+End Class
