@@ -118,6 +118,28 @@ Public Class ClassControl
         Next ctl
     End Sub
 
+    ''' <summary>
+    ''' Gives the section its title bar. A section with lists fills them first, then calls this.
+    ''' </summary>
+    Public Overridable Sub Init()
+        Configure()
+    End Sub
+
+    ''' <summary>
+    ''' Sets a new class's values; a section whose controls start empty keeps them.
+    ''' </summary>
+    Public Overridable Sub InitClear()
+    End Sub
+
+    ''' <summary>
+    ''' The section's type name, which ClassCreator.DoNew compares.
+    ''' </summary>
+    Public ReadOnly Property ControlType() As String
+        Get
+            Return Me.GetType.Name
+        End Get
+    End Property
+
     Public Overridable Function ToHTML(ByVal tHTML As String) As String
         Return tHTML
     End Function

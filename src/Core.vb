@@ -15,6 +15,32 @@ Module Core
             Return Name & " v" & Version
         End Function
     End Class
+    ''' <summary>
+    ''' Which parts the class sections build and write: their controls, and every defense bonus.
+    ''' </summary>
+    Public Class WhatToShow
+        Public Const GUI As Boolean = True
+        Public Const HideControl As Boolean = False
+    End Class
+    ''' <summary>
+    ''' Off in the program; on, the powers sections build no panel and neither sort nor export.
+    ''' </summary>
+    Public Const Debug As Boolean = False
+    ''' <summary>
+    ''' The preview's stylesheet tag; every export puts the plain tag in its place.
+    ''' </summary>
+    Public Const PowerHTMLCSSEmbeddedPath As String = "<style type=""text/css"" media=""screen"">"
+    Public Const PowerHTMLCSSInlinePath As String = "<style type=""text/css"">"
+    ''' <summary>
+    ''' Written after each panel's text in the text export.
+    ''' </summary>
+    Public Const HTMLNewLine As String = "<br />"
+    ''' <summary>
+    ''' The proficiency placeholders of the class template.
+    ''' </summary>
+    Public Const stmpl_ClassArmourProficiencies As String = "<!-- ArmourProficiencies -->"
+    Public Const stmpl_ClassWeaponProficiencies As String = "<!-- WeaponProficiencies -->"
+    Public Const stmpl_ClassImplements As String = "<!-- Implements -->"
     Public PowerSourcesFile As String
     Public DamageTypesFile As String
     Public EffectTypesFile As String

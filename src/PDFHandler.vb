@@ -31,6 +31,13 @@ Public Class PDFHandler
     Public Sub NewPDF()
         PDF = New PdfDocument()
         Elements = New List(Of Image)()
+        ' The layout follows the page that AddPage makes, in points, which are the pixels of the
+        ' 72 dpi card images.
+        Dim DefaultPage As New PdfPage
+        PageSize = New Size(DefaultPage.Width.Point, DefaultPage.Height.Point)
+        Margins = New Size(28, 28)
+        Gap = 8
+        PageSizeWithMargin = New Size(PageSize.Width - Margins.Width * 2, PageSize.Height - Margins.Height * 2)
     End Sub
     Public Function WinFormToXForm(WinForm As Control) As XForm
         'Copy every relevent element from the WinForm to the XForm
@@ -46,13 +53,13 @@ Public Class PDFHandler
 
         'Background
         Dim col As Color = ColorTranslator.FromHtml("#F3F4F9")
-        gfx.DrawRectangle(New XSolidBrush(XColor.FromArgb(col.ToArgb())), New Rectangle(0, 0, Save.PixelWidth, Save.PixelHeight))
+        gfx.DrawRectangle(New XSolidBrush(XColor.FromArgb(col.ToArgb())), New XRect(0, 0, Save.PixelWidth, Save.PixelHeight))
 
         'Box close
         Dim Origin As Integer = 8
         ' White box inset by Origin on every side, leaving an 8-unit border of the background
         ' colour.
-        gfx.DrawRectangle(XBrushes.White, New Rectangle(Origin, Origin, Save.PixelWidth - Origin * 2, Save.PixelHeight - Origin * 2))
+        gfx.DrawRectangle(XBrushes.White, New XRect(Origin, Origin, Save.PixelWidth - Origin * 2, Save.PixelHeight - Origin * 2))
 
         Dim element As Control
         ' Only controls whose type is exactly Label are drawn. Their Location is used as the text
@@ -101,7 +108,9 @@ Public Class PDFHandler
         Dim ElementCount As Integer = 0
         Dim currX, currY As Integer
         For Each element As System.Drawing.Image In Elements
-            Dim actualimage As XImage = XImage.FromGdiPlusImage(element)
+            Dim ImageStream As New System.IO.MemoryStream
+            element.Save(ImageStream, Imaging.ImageFormat.Png)
+            Dim actualimage As XImage = XImage.FromStream(ImageStream)
             actualimage.Interpolate = True
             gfx.DrawImage(actualimage, Margins.Width + currX * spacing.Width, Margins.Height + currY * spacing.Height)
             ElementCount += 1

@@ -310,6 +310,43 @@ Public Class ccPowers_PowerControl
     Private ExpandMenu As ToolStripMenuItem
 
     ''' <summary>
+    ''' A collapsed card: the power's page beside a grab that drags it (left button) and opens its
+    ''' menu (right button).
+    ''' </summary>
+    Public Sub New(ByVal html As String, ByVal xml As String)
+        wb_Power = New WebBrowser
+        pn_SideGrab = New Panel
+        wb_Timer = New Timer
+        PowerMenuStrip = New ContextMenuStrip
+        ExpandMenu = New ToolStripMenuItem("Expand", Nothing, AddressOf ExpandMenuOption_Click)
+
+        PowerMenuStrip.Items.Add("Extract", Nothing, AddressOf ExtractMenuOption_Click)
+        PowerMenuStrip.Items.Add("Edit", Nothing, AddressOf EditMenuOption_Click)
+        PowerMenuStrip.Items.Add(ExpandMenu)
+        PowerMenuStrip.Items.Add("Delete", Nothing, AddressOf DeleteMenuOption_Click)
+
+        pn_SideGrab.Dock = DockStyle.Left
+        pn_SideGrab.Width = 16
+        pn_SideGrab.BackColor = Color.SteelBlue
+        pn_SideGrab.Cursor = Cursors.SizeAll
+        pn_SideGrab.ContextMenuStrip = PowerMenuStrip
+
+        wb_Power.Dock = DockStyle.Fill
+        wb_Power.ScrollBarsEnabled = False
+        wb_Power.IsWebBrowserContextMenuEnabled = False
+        wb_Power.WebBrowserShortcutsEnabled = False
+
+        Me.BorderStyle = BorderStyle.FixedSingle
+        Me.Height = 36
+        Me.Controls.Add(wb_Power)
+        Me.Controls.Add(pn_SideGrab)
+
+        wb_Timer.Interval = 100
+        Me.XML = xml
+        Me.DocumentText = html
+    End Sub
+
+    ''' <summary>
     ''' Setting the text through this property starts the timer that sizes the card once the page
     ''' has a body.
     ''' </summary>
@@ -455,7 +492,7 @@ Public Class ccPowers_PowerControl
 #Region " Drag and Drop functions "
 
     Private Sub pn_SideGrab_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pn_SideGrab.MouseDown
-        If Debug Then
+        If Not Debug Then
             If e.Button <> Windows.Forms.MouseButtons.Right Then
                 If e.Button = Windows.Forms.MouseButtons.Left And Core.ClassCreatorWindow.DragTimer.Enabled = False Then
                     ' Create a new temporary panel

@@ -70,7 +70,7 @@ Public Class Main
     End Sub
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        Application.Exit()
+        Windows.Forms.Application.Exit()
     End Sub
 
     Private Sub btn_ClassCreator_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ClassCreator.Click

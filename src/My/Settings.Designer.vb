@@ -42,6 +42,33 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("#619869")>  _
+        Public ReadOnly Property UIAtWillColor() As String
+            Get
+                Return CType(Me("UIAtWillColor"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("#961334")>  _
+        Public ReadOnly Property UIEncounterAndDailyColor() As String
+            Get
+                Return CType(Me("UIEncounterAndDailyColor"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("#2A5D8F")>  _
+        Public ReadOnly Property UIUtilityColor() As String
+            Get
+                Return CType(Me("UIUtilityColor"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

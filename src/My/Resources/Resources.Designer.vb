@@ -286,5 +286,140 @@ Namespace My.Resources
                 Return ResourceManager.GetString("texttemplate", resourceCulture)
             End Get
         End Property
+        
+        '''<summary>
+        '''  Looks up a localized string similar to a line break between the trained and the chosen skills.
+        '''</summary>
+        Friend ReadOnly Property classEol() As String
+            Get
+                Return ResourceManager.GetString("classEol", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string similar to the sentence giving how many class skills to choose.
+        '''</summary>
+        Friend ReadOnly Property classRCSkillsAllowedAuto() As String
+            Get
+                Return ResourceManager.GetString("classRCSkillsAllowedAuto", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string similar to the count's placeholder in classRCSkillsAllowedAuto.
+        '''</summary>
+        Friend ReadOnly Property classRCSkillsAllowedAutoReplace() As String
+            Get
+                Return ResourceManager.GetString("classRCSkillsAllowedAutoReplace", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string similar to the class skills line.
+        '''</summary>
+        Friend ReadOnly Property classRCSkillsAutomatic() As String
+            Get
+                Return ResourceManager.GetString("classRCSkillsAutomatic", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string similar to the list's placeholder in classRCSkillsAutomatic.
+        '''</summary>
+        Friend ReadOnly Property classRCSkillsAutomaticReplace() As String
+            Get
+                Return ResourceManager.GetString("classRCSkillsAutomaticReplace", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string similar to the list's placeholder in classRCSkillsTrainedFormat.
+        '''</summary>
+        Friend ReadOnly Property classRCSkillsListReplace() As String
+            Get
+                Return ResourceManager.GetString("classRCSkillsListReplace", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string similar to the skills placeholder of the class template.
+        '''</summary>
+        Friend ReadOnly Property classRCSkillsReplace() As String
+            Get
+                Return ResourceManager.GetString("classRCSkillsReplace", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string similar to the trained skills line.
+        '''</summary>
+        Friend ReadOnly Property classRCSkillsTrainedFormat() As String
+            Get
+                Return ResourceManager.GetString("classRCSkillsTrainedFormat", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string similar to and.
+        '''</summary>
+        Friend ReadOnly Property str_and() As String
+            Get
+                Return ResourceManager.GetString("str_and", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string similar to or.
+        '''</summary>
+        Friend ReadOnly Property str_or() As String
+            Get
+                Return ResourceManager.GetString("str_or", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string similar to None.
+        '''</summary>
+        Friend ReadOnly Property Str_None() As String
+            Get
+                Return ResourceManager.GetString("Str_None", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string similar to None.
+        '''</summary>
+        Friend ReadOnly Property Str_NoneSelected() As String
+            Get
+                Return ResourceManager.GetString("Str_NoneSelected", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string similar to Primary Ability:.
+        '''</summary>
+        Friend ReadOnly Property Str_PrimaryAbility() As String
+            Get
+                Return ResourceManager.GetString("Str_PrimaryAbility", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string similar to Secondary Ability:.
+        '''</summary>
+        Friend ReadOnly Property Str_SecondaryAbility() As String
+            Get
+                Return ResourceManager.GetString("Str_SecondaryAbility", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string similar to Tertiary Ability:.
+        '''</summary>
+        Friend ReadOnly Property Str_TertiaryAbility() As String
+            Get
+                Return ResourceManager.GetString("Str_TertiaryAbility", resourceCulture)
+            End Get
+        End Property
     End Module
 End Namespace
