@@ -30,8 +30,8 @@ Public Class ClassModifierHelper
 
         txt_Name.Text = ModifierData_Name
         txt_Effect.Text = ModifierData_Effect
-        ' WhichModifier needs at least eight characters; "ModifierArmor" shows "Armor".
-        Me.Text = "D&D 4e Class Modifier Editor - " + WhichModifier.Substring("Modifier".Length)
+        ' WhichModifier is the button's Tag, for example "Hit".
+        Me.Text = "D&D 4e Class Modifier Editor - " + WhichModifier
         Cancelled = False
     End Sub
 

@@ -146,6 +146,10 @@ Module Core
         PowerControls.Add(New pcAttackPrimary)
         PowerControls.Add(New pcAttackSecondary)
         PowerControls.Add(New pcAttackTertiary)
+        ' Each panel gets its title bar once its constructor has set its final name.
+        For Each pc As PowerControl In PowerControls
+            pc.Configure()
+        Next
     End Sub
     Public Sub RegisterClassControls()
         ClassControls = New List(Of ClassControl)

@@ -83,10 +83,10 @@ Public Class HTMLHandler
         Try
             Styles.Clear()
             Const tg1 As String = "<style"
-            Const tg2 As String = ">"
+            Const tg2 As String = "</style>"
             Dim InnerStyle = GetInnerText(tg1, tg2)
             ' Take it line by line and prepare a style structure for each result.
-            Dim regEx As New Regex("^(.+?)\s+?{(.+?)}")
+            Dim regEx As New Regex("^(.+?)\s+?{(.+?)}", RegexOptions.Multiline)
             Dim m As Match = regEx.Match(InnerStyle)
             While m.Success
                 Dim style As New _structStyle

@@ -43,11 +43,11 @@ Public Class PowerCardCreator
         l = New Label
         l.Name = "lbl_Name"
         ' The same label is reused for three lookups, and only its Name changes between them.
-        name = xmlh.GetDataStringForControl("Value", l)
+        name = xmlh.GetDataStringForControl("Name", l)
         l.Name = "lbl_HoverName"
-        hovername = xmlh.GetDataStringForControl("Value", l)
+        hovername = xmlh.GetDataStringForControl("Name", l)
         l.Name = "lbl_Usage"
-        Dim Usage As String = xmlh.GetDataStringForControl("Value", l)
+        Dim Usage As String = xmlh.GetDataStringForControl("Name", l)
         ' Chr(13) puts the hover name on the line above the name.
         l.Text = hovername & Chr(13) & name
         l.AutoSize = False

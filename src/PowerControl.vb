@@ -119,6 +119,15 @@ Partial Public Class PowerControl
             End If
         Next
     End Sub
+    ''' <summary>
+    ''' Records whether a loaded panel is in use, so that a power rendered without showing its
+    ''' panels leaves out an attack that was saved disabled.
+    ''' </summary>
+    Public WriteOnly Property SetState() As Boolean
+        Set(ByVal value As Boolean)
+            DoNotUse = Not value
+        End Set
+    End Property
     Public Overridable Function ToHTML(ByVal tHTML As String) As String
         Return tHTML
     End Function

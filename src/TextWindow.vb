@@ -14,7 +14,9 @@ Public Class TextWindow
     End Sub
 
     Private Sub TextWindow_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Attached here, so right-clicking the text box offers Copy to Clipboard.
+        ' Attached here, so right-clicking the text box offers Copy to Clipboard. Mono gives a text
+        ' box its own edit menu, which would show instead.
+        tb_Source.ContextMenu = Nothing
         tb_Source.ContextMenuStrip = TextContextMenu
 
     End Sub

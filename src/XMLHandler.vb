@@ -13,11 +13,18 @@ Public Class XMLHandler
         If isClassFile Then
             XMLRoot = XMLData.CreateElement("entry")
             XMLRoot.SetAttribute("generator", Core.Application.Version)
+            RootID = "schemadata"
         ElseIf isPowerFile Then
             XMLRoot = XMLData.CreateElement("power")
             XMLRoot.SetAttribute("generator", Core.Application.Version)
+            RootID = "powerdata"
         End If
+        XMLRoot.SetAttribute("schema", "408")
         XMLData.AppendChild(XMLRoot)
+        ' The controls' sections go into this element, where the readers look for them.
+        XMLSubRoot = XMLData.CreateElement("powercontrol")
+        XMLSubRoot.SetAttribute("name", RootID)
+        XMLRoot.AppendChild(XMLSubRoot)
     End Sub
 
     Function XMLVersion() As String
@@ -68,15 +75,15 @@ Public Class XMLHandler
     End Sub
 
     Sub AddPowerControl(ByVal pcName As String)
-        XMLSubRoot = XMLData.CreateElement("powercontrol")
+        XMLSubRoot = XMLData.CreateElement("classcontrol")
         XMLSubRoot.SetAttribute("name", pcName)
-        XMLRoot.AppendChild(XMLSubRoot)
+        XMLRoot.FirstChild.AppendChild(XMLSubRoot)
     End Sub
 
     Sub AddClassControl(ByVal pcName As String)
         XMLSubRoot = XMLData.CreateElement("classcontrol")
         XMLSubRoot.SetAttribute("name", pcName)
-        XMLRoot.AppendChild(XMLSubRoot)
+        XMLRoot.FirstChild.AppendChild(XMLSubRoot)
     End Sub
     Sub CommitPowerControl()
         ' The control element was already attached when it was added. Clearing the sub-root only
@@ -99,9 +106,8 @@ Public Class XMLHandler
         End Select
 
         Dim RefData As List(Of String) = New List(Of String)
-        ' RootID is set only by Load or LoadXML, so lookups work only after a document has been
-        ' loaded.
-        Dim Path As String = XMLRoot.Name & "/powercontrol[@name=" & RootID & "]/classcontrol[@name=" & ccName & "]"
+        ' RootID is set by Initialise, Load or LoadXML.
+        Dim Path As String = XMLRoot.Name & "/powercontrol[@name='" & RootID & "']/classcontrol[@name='" & ccName & "']"
         Dim ControlRoot As XmlElement = CType(XMLData.SelectSingleNode(Path), XmlElement)
 
         For Each SubControl As XmlElement In ControlRoot.ChildNodes
@@ -127,7 +133,7 @@ Public Class XMLHandler
     Sub AddControlDataString(ByVal Control As Control)
         Dim NewControl As XmlElement
         NewControl = XMLData.CreateElement(Control.Name)
-        NewControl.InnerText = CRtoBR(Control.Text)
+        NewControl.InnerText = Control.Text.Replace(vbCrLf, "{BR}")
         ' Setting IsEmpty writes the element as a self-closing tag instead of an open and close
         ' pair.
         If NewControl.InnerText.Length = 0 Then
@@ -143,7 +149,7 @@ Public Class XMLHandler
                 Return Nothing
         End Select
 
-        Dim Path As String = XMLRoot.Name & "/powercontrol[@name=" & RootID & "]/classcontrol[@name=" & ccName & "]/" & control.Name
+        Dim Path As String = XMLRoot.Name & "/powercontrol[@name='" & RootID & "']/classcontrol[@name='" & ccName & "']/" & control.Name
         Dim ControlRoot As XmlElement = CType(XMLData.SelectSingleNode(Path), XmlElement)
         If ControlRoot Is Nothing Then
             Return Nothing
@@ -177,12 +183,12 @@ Public Class XMLHandler
             XTreeNode.SetAttribute("text", TreeNode.Text)
             ' Line breaks stored as {BR} are turned back into CRLF by GetTreeViewForControl when
             ' the file is read.
-            XTreeNode.SetAttribute("tag", CRtoBR(CStr(TreeNode.Tag)))
+            XTreeNode.SetAttribute("tag", CStr(TreeNode.Tag).Replace(vbCrLf, "{BR}"))
             For Each SubNode As TreeNode In TreeNode.Nodes
                 Dim XSubNode As XmlElement
                 XSubNode = XMLData.CreateElement("treesubnode")
                 XSubNode.SetAttribute("text", SubNode.Text)
-                XSubNode.SetAttribute("tag", CRtoBR(CStr(SubNode.Tag)))
+                XSubNode.SetAttribute("tag", CStr(SubNode.Tag).Replace(vbCrLf, "{BR}"))
                 XTreeNode.AppendChild(XSubNode)
             Next
             MainNode.AppendChild(XTreeNode)
@@ -200,10 +206,10 @@ Public Class XMLHandler
 
     Sub AddControlDataValue(ByVal Control As Object)
         Dim NewControl As XmlElement
-        ' The parameter is late bound, so the control must expose Valuemember and SelectedValue.
-        ' The ValueMember text must also be a valid XML element name.
-        NewControl = XMLData.CreateElement(CStr(Control.Valuemember))
-        NewControl.InnerText = CStr(Control.SelectedValue)
+        ' The parameter is late bound, so the control must expose Name and Value, as a TrackBar
+        ' or a NumericUpDown does.
+        NewControl = XMLData.CreateElement(CStr(Control.Name))
+        NewControl.InnerText = CStr(Control.Value)
         XMLSubRoot.AppendChild(NewControl)
     End Sub
 
@@ -218,9 +224,9 @@ Public Class XMLHandler
             outstring &= z & ", "
         Next
         If outstring.Length > 0 Then
-            ' Only the final character is dropped. For checked items "A" and "B" the text becomes
-            ' "A, B,".
-            newC.InnerText = outstring.Substring(0, outstring.Length - 1)
+            ' The final separator is dropped. For checked items "A" and "B" the text becomes
+            ' "A, B".
+            newC.InnerText = outstring.Substring(0, outstring.Length - 2)
         End If
         XMLSubRoot.AppendChild(newC)
     End Sub
@@ -288,7 +294,7 @@ Public Class XMLHandler
     End Sub
 
     Function GetDataStringForControl(ByVal pcName As String, ByVal control As Control) As String
-        Dim Path As String = XMLRoot.Name & "/powercontrol[@name=" & RootID & "]/classcontrol[@name=" & pcName & "]/" & control.Name
+        Dim Path As String = XMLRoot.Name & "/powercontrol[@name='" & RootID & "']/classcontrol[@name='" & pcName & "']/" & control.Name
         Dim ControlRoot As XmlElement = CType(XMLData.SelectSingleNode(Path), XmlElement)
         If ControlRoot Is Nothing Then
             Return ""
@@ -299,15 +305,14 @@ Public Class XMLHandler
     End Function
 
     Function GetDataStringArrayForControl(ByVal pcName As String, ByVal control As Control) As List(Of String)
-        Dim Path As String = XMLRoot.Name & "/powercontrol[@name=" & RootID & "]/classcontrol[@name=" & pcName & "]/" & control.Name
+        Dim Path As String = XMLRoot.Name & "/powercontrol[@name='" & RootID & "']/classcontrol[@name='" & pcName & "']/" & control.Name
         Dim ControlRoot As XmlElement = CType(XMLData.SelectSingleNode(Path), XmlElement)
         If ControlRoot Is Nothing Then
             Return Nothing
         Else
             Dim ArrayString As String = ControlRoot.InnerText
-            ' Splitting "A, B," on commas gives "A", " B" and "", with the space kept and a final
-            ' empty entry.
-            Dim DeString As String() = ArrayString.Split(New Char() {","c})
+            ' Splitting "A, B" on the separator gives "A" and "B".
+            Dim DeString As String() = ArrayString.Split(New String() {", "}, StringSplitOptions.None)
             Dim ReturnList As List(Of String) = New List(Of String)
             For Each strTest As String In DeString
                 ReturnList.Add(strTest)
@@ -318,7 +323,7 @@ Public Class XMLHandler
 
     Function GetPowerFrequency() As Object
         If RootID = "powerdata" Then
-            Dim path As String = XMLRoot.Name & "/powercontrol[@name=" & RootID & "]/classcontrol[@name=frequency]"
+            Dim path As String = XMLRoot.Name & "/powercontrol[@name='" & RootID & "']/classcontrol[@name='Name']/lbl_Usage"
             Dim ControlRoot As XmlElement = CType(XMLData.SelectSingleNode(path), XmlElement)
             ' This returns the frequency text for power files and Nothing for class files.
             Return ControlRoot.InnerText
@@ -329,11 +334,11 @@ Public Class XMLHandler
     Sub SetPowerLevel(ByVal Level As String)
         If RootID = "powerdata" Then
             Dim PowerLevelControl As XmlElement
-            Dim path As String = XMLRoot.Name & "/powercontrol[@name=" & RootID & "]/classcontrol[@name=normalisedlevel]"
+            Dim path As String = XMLRoot.Name & "/powercontrol[@name='" & RootID & "']/classcontrol[@name='Name']/txt_Level"
             PowerLevelControl = CType(XMLData.SelectSingleNode(path), XmlElement)
             PowerLevelControl.InnerText = Level
 
-            path = XMLRoot.Name & "/powercontrol[@name=" & RootID & "]/classcontrol[@name=periodical]"
+            path = XMLRoot.Name & "/powercontrol[@name='" & RootID & "']/classcontrol[@name='Name']/cb_Periodical"
             Dim PeriodicalControl As XmlElement
             PeriodicalControl = CType(XMLData.SelectSingleNode(path), XmlElement)
             ' Choosing Component forces the periodical value to Component. Leaving Component
@@ -349,7 +354,7 @@ Public Class XMLHandler
 
     Sub SetPowerClassName(ByVal Name As String)
         If RootID = "powerdata" Then
-            Dim path As String = XMLRoot.Name & "/powercontrol[@name=" & RootID & "]/classcontrol[@name=name]"
+            Dim path As String = XMLRoot.Name & "/powercontrol[@name='" & RootID & "']/classcontrol[@name='Name']/txt_ClassName"
             Dim ControlRoot As XmlElement = CType(XMLData.SelectSingleNode(path), XmlElement)
             ControlRoot.InnerText = Name
         End If

@@ -382,8 +382,8 @@ Public Class ccPowers_PowerControl
 
         ' Create a temporary variable so we can get data
         Dim temp As New TextBox
-        temp.Name = "tb_Name"
-        Dim powerName As String = xml.GetDataStringForControl("tb_Name", temp)
+        temp.Name = "lbl_Name"
+        Dim powerName As String = xml.GetDataStringForControl("Name", temp)
 
         ' Check to make sure a power name is available
         If powerName IsNot Nothing Then

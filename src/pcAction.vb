@@ -1,6 +1,13 @@
 Public Class pcAction
     Inherits PowerControl
 
+    Public Sub New()
+        Me.pcName = "Action"
+        Me.AlwaysShow = True
+        cb_Action.Items.AddRange(New Object() {"Standard Action", "Move Action", "Minor Action", "Free Action", "No Action", "Immediate Interrupt (Trigger)", "Immediate Reaction (Trigger)", "Opportunity Action (Trigger)"})
+        cb_Action.SelectedIndex = 0
+    End Sub
+
     Private Sub cb_Action_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_Action.SelectedIndexChanged
         ' This is a case-sensitive substring test, so any action text containing "Trigger" enables
         ' the box.

@@ -11,6 +11,41 @@ Public Class pcAttackPrimary
     Private DefaultDivider As String
     Friend ClassModifierHit_Name, ClassModifierHit_Effect, ClassModifierMiss_Name, ClassmodifierMiss_Effect, ClassModifierEffect_Name, ClassmodifierEffect_Effect, ClassModifierSustain_Name, ClassmodifierSustain_Effect As String
 
+    Public Sub New()
+        MyBase.New()
+        ' ToXML and FromXML keep the type, range and sustain fields only under this name.
+        Me.pcName = "Attack"
+        Me.AlwaysShow = True
+        cb_Attack.Items.AddRange(New Object() {"Strength", "Constitution", "Dexterity", "Intelligence", "Wisdom", "Charisma"})
+        cb_Defense.Items.AddRange(New Object() {"AC", "Fortitude", "Reflex", "Will"})
+        For i As Integer = -5 To 5
+            cb_AttackModifier.Items.Add(CStr(i))
+            cb_DefenseModifier.Items.Add(CStr(i))
+        Next
+        cb_AttackType.Items.AddRange(New Object() {"Strike", "Move", "Push", "Pull", "Area Burst", "Other"})
+        cb_AttackRange.Items.Add("Personal")
+        For i As Integer = 1 To 20
+            cb_AttackRange.Items.Add(CStr(i))
+        Next
+        cb_SustainAction.Items.AddRange(New Object() {"None", "Minor", "Move", "Standard"})
+        cb_Attack.SelectedIndex = 0
+        cb_Defense.SelectedIndex = 0
+        cb_AttackModifier.Text = "0"
+        cb_DefenseModifier.Text = "0"
+        cb_AttackType.SelectedIndex = 0
+        cb_AttackRange.SelectedIndex = 1
+        cb_SustainAction.SelectedIndex = 0
+        ' No class modifier until one is set.
+        ClassModifierHit_Name = ""
+        ClassModifierHit_Effect = ""
+        ClassModifierMiss_Name = ""
+        ClassmodifierMiss_Effect = ""
+        ClassModifierEffect_Name = ""
+        ClassmodifierEffect_Effect = ""
+        ClassModifierSustain_Name = ""
+        ClassmodifierSustain_Effect = ""
+    End Sub
+
     Private Sub tb_Attacks_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tb_Attacks.Scroll
         lbl_Attacks.Text = tb_Attacks.Value
         ' Per-target rolls only make sense with more than one attack, so the box stays disabled at

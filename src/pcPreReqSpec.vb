@@ -49,7 +49,8 @@ Public Class pcPreReqSpec
             t_Special_Box = ""
         Else
             ' Box markers this section does not use are replaced with empty strings so they are
-            ' not left in the output.
+            ' not left in the output, the attack panels' markers first.
+            t_Special_Box = t_Special_Box.Replace("[name]", "").Replace("[effect]", "").Replace("[classmodifierdivider]", "").Replace("[classmodifiername]", "").Replace("[classmodifier]", "")
             t_Special_Box = t_Special_Box.Replace("<!-- BOX_LABEL -->", "")
             t_Special_Box = t_Special_Box.Replace("<!-- BOX_TITLE -->", t_Special_Label)
             t_Special_Box = t_Special_Box.Replace("<!-- BOX_TEXT -->", t_Special)
@@ -119,6 +120,7 @@ Public Class pcPreReqSpec
         If (Me.txt_Special.Text.Length = 0) Then
             t_Special_Box = ""
         Else
+            t_Special_Box = t_Special_Box.Replace("[name]", "").Replace("[effect]", "").Replace("[classmodifierdivider]", "").Replace("[classmodifiername]", "").Replace("[classmodifier]", "")
             t_Special_Box = t_Special_Box.Replace("<!-- BOX_LABEL -->", "")
             t_Special_Box = t_Special_Box.Replace("<!-- BOX_TITLE -->", t_Special_Label)
             t_Special_Box = t_Special_Box.Replace("<!-- BOX_TEXT -->", t_Special)

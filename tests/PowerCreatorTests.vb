@@ -1,0 +1,120 @@
+Imports System.Reflection
+
+Public Class PowerCreatorTests
+
+    Private Shared Function Panel(Of T As PowerControl)(ByVal editor As PowerCreator) As T
+        Return editor.flp_PowerControls.Controls.OfType(Of T)().First()
+    End Function
+
+    ''' <summary>
+    ''' Fills every panel: two attacks, keywords, a trigger action, prerequisites, a special and a
+    ''' multi-line hit text.
+    ''' </summary>
+    Friend Shared Sub FillPower(ByVal editor As PowerCreator, ByVal name As String, ByVal usage As String)
+        Dim general = Panel(Of pcGeneral)(editor)
+        general.lbl_Name.Text = name
+        general.lbl_HoverName.Text = "Wizard Attack 1"
+        general.lbl_Usage.Text = usage
+        general.txt_ClassName.Text = "Wizard"
+        general.txt_Level.Text = "1"
+        Dim keywords = Panel(Of pcKeywords)(editor)
+        keywords.clb_PowerSources.SetItemChecked(keywords.clb_PowerSources.Items.IndexOf("Arcane"), True)
+        keywords.clb_DamageTypes.SetItemChecked(keywords.clb_DamageTypes.Items.IndexOf("Fire"), True)
+        keywords.clb_Accessories.SetItemChecked(keywords.clb_Accessories.Items.IndexOf("Implement"), True)
+        Dim action = Panel(Of pcAction)(editor)
+        action.cb_Action.Text = "Immediate Reaction (Trigger)"
+        action.txt_Trigger.Text = "An enemy moves adjacent to you"
+        Dim prereq = Panel(Of pcPreReqSpec)(editor)
+        prereq.txt_Prerequisite.Text = "Trained in Arcana"
+        prereq.txt_Requirement.Text = "Wielding a wand"
+        prereq.txt_Special.Text = "Usable twice per encounter"
+        Dim attack = Panel(Of pcAttackPrimary)(editor)
+        attack.cb_AttackType.Text = "Area Burst"
+        attack.cb_AttackSubtype.Text = "Burst 2"
+        attack.cb_AttackRange.Text = "10"
+        attack.cb_Attack.Text = "Intelligence"
+        attack.cb_AttackModifier.Text = "2"
+        attack.cb_Defense.Text = "Reflex"
+        attack.tb_Attacks.Value = 3
+        attack.cb_PerTarget.Checked = True
+        attack.txt_Target.Text = "Each creature in the burst"
+        attack.txt_HitDetails.Text = "2d6 + Intelligence modifier fire damage." & vbCrLf & "The target is dazed."
+        attack.txt_Miss.Text = "Half damage."
+        attack.txt_Effect.Text = "The burst creates a zone of fire."
+        attack.cb_SustainAction.Text = "Minor"
+        attack.txt_SustainEffect.Text = "The zone persists."
+        attack.ClassModifierHit_Name = "Staff of Fire"
+        attack.ClassModifierHit_Effect = "Add 1d6 fire damage."
+        Dim secondary = Panel(Of pcAttackSecondary)(editor)
+        If secondary.isDisabled Then secondary.ToggleEnable()
+        secondary.cb_Attack.Text = "Intelligence"
+        secondary.cb_Defense.Text = "Fortitude"
+        secondary.txt_Target.Text = "The same target"
+        secondary.txt_HitDetails.Text = "The target is knocked prone."
+    End Sub
+
+    ''' <summary>
+    ''' Every field of every panel, by panel and control name.
+    ''' </summary>
+    Private Shared Function Fields(ByVal editor As PowerCreator) As Dictionary(Of String, String)
+        Dim all As New Dictionary(Of String, String)
+        For Each pc As PowerControl In editor.flp_PowerControls.Controls
+            For Each c As Control In pc.Controls
+                Dim value As String = Nothing
+                If TypeOf c Is TextBox OrElse TypeOf c Is ComboBox Then value = c.Text
+                If TypeOf c Is CheckBox Then value = CType(c, CheckBox).Checked.ToString
+                If TypeOf c Is TrackBar Then value = CType(c, TrackBar).Value.ToString
+                If TypeOf c Is CheckedListBox Then value = String.Join(",", CType(c, CheckedListBox).CheckedItems.Cast(Of String))
+                If value IsNot Nothing Then all(pc.pcName & "." & c.Name) = value
+            Next
+            all(pc.pcName & ".isDisabled") = pc.isDisabled.ToString
+            If TypeOf pc Is pcAttackPrimary Then all(pc.pcName & ".HitName") = CType(pc, pcAttackPrimary).ClassModifierHit_Name
+        Next
+        Return all
+    End Function
+
+    Private Shared Function Preview(ByVal editor As PowerCreator) As String
+        GetType(PowerCreator).GetMethod("timer_CheckHTML_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(editor, {Nothing, EventArgs.Empty})
+        Return editor.wb_PowerHTML.DocumentText
+    End Function
+
+    <Fact>
+    Public Sub SavedPowerLoadsBackIntoNewPanels()
+        Prepare()
+        Dim editor As New PowerCreator
+        editor.Show()
+        editor.DoNew()
+        FillPower(editor, "Fire Burst", "Encounter")
+        Dim saved = Fields(editor)
+        Dim file = TempFile(".ptp")
+        IO.File.WriteAllText(file, editor.GetPowerXML())
+        editor.Close()
+
+        Dim loaded As New PowerCreator
+        loaded.Show()
+        loaded.DoNew()
+        loaded.LoadPowerFromFile(file)
+        Dim back = Fields(loaded)
+        loaded.Close()
+        For Each field In saved
+            Assert.Equal(field.Key & "=" & field.Value, field.Key & "=" & back(field.Key))
+        Next
+        Assert.Equal("False", back("Secondary Attack.isDisabled"))
+    End Sub
+
+    <Fact>
+    Public Sub PreviewHoldsTheValuesAndNoPlaceholder()
+        Prepare()
+        Dim editor As New PowerCreator
+        editor.Show()
+        editor.DoNew()
+        FillPower(editor, "Fire Burst", "Encounter")
+        Dim html = Preview(editor)
+        editor.Close()
+        For Each value In {"Fire Burst", "Arcane; Fire; Implement", "Immediate Reaction (Trigger)", "Trained in Arcana", "Usable twice per encounter", "fire damage.<br /><br />The target is dazed.", "Staff of Fire", "The target is knocked prone.", "The zone persists."}
+            Assert.Contains(value, html)
+        Next
+        Assert.Null(Placeholder(Shown(html)))
+        Assert.DoesNotContain("<!-- PR_", html)
+    End Sub
+End Class
