@@ -48,7 +48,7 @@ Public Class ClassControl
             isDisabled = True
             btn_Active.Text = "+"
             For Each ctl As Control In Me.Controls
-                If Not ctl.Name = "txt_Title" Then
+                If Not ctl.Name = "pn_TitleBar" Then
                     ctl.Tag = ctl.Enabled
                     ctl.Enabled = False
                     pn_TitleBar.BackColor = Color.LightGray

@@ -178,7 +178,7 @@ Public Class ClassCreator
     End Sub
 
     Private Sub SaveClassToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveClassToolStripMenuItem.Click
-        Dim ClassName As String = Core.GetGlobalStringOfClassControl("ccGeneral_Name")
+        Dim ClassName As String = Core.GetGlobalStringOfClassControl("General")
         ' With no class name there is nothing to name the file after, so nothing is saved.
         If ClassName IsNot Nothing Then
 
@@ -217,7 +217,7 @@ Public Class ClassCreator
                     typename = "Text File (*.txt)|*.txt"
             End Select
             sfd.Filter = typename & "|" & sfd.Filter
-            sfd.FileName = Core.CreateValidFileName(Core.GetGlobalStringOfClassControl("ccGeneral_Name")) & "." & type0
+            sfd.FileName = Core.CreateValidFileName(Core.GetGlobalStringOfClassControl("General")) & "." & type0
 
             Dim DialogResult As System.Windows.Forms.DialogResult = sfd.ShowDialog
             If sfd.FileName.Length > 0 And DialogResult = Windows.Forms.DialogResult.OK Then

@@ -162,14 +162,14 @@ Module Core
         ClassControls.Add(New ccHealth)
         ClassControls.Add(New ccSkills)
         ClassControls.Add(New ccClassFeatures)
-        ' Adds 31 power sections named "Powers", "Powers1" through "Powers30"; lookups by name
-        ' return the first match.
+        ' Adds 31 power sections: "Class Powers", then "Level 1" through "Level 30", whose second
+        ' word is the level the section gives its powers.
         For i As Integer = 0 To 30
             Dim pc As New ccPowers
             If i = 0 Then
-                pc.ccName = "Powers"
+                pc.ccName = "Class Powers"
             Else
-                pc.ccName = "Powers" & i
+                pc.ccName = "Level " & i
             End If
             ClassControls.Add(pc)
         Next

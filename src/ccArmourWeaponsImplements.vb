@@ -4,6 +4,17 @@ Partial Public Class ccArmourWeaponsImplements
     Dim Weapons As String()
     Dim Implement As String()
 
+    Public Sub New()
+        ccName = "Proficiencies"
+    End Sub
+
+    Public Overrides Sub Init()
+        ListToCheckedListBox(clb_ArmourProficiencies, GetListFromTextFile(ArmoursFile))
+        ListToCheckedListBox(clb_WeaponProficiencies, GetListFromTextFile(WeaponsFile))
+        ListToCheckedListBox(clb_Implements, GetListFromTextFile(ImplementsFile))
+        MyBase.Init()
+    End Sub
+
     Overloads Overrides Function ToXML(ByVal XMLBuilder As XMLHandler) As XMLHandler
 
         ' The three lists are added between AddClassControl and CommitClassControl, under ccName.

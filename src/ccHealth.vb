@@ -40,7 +40,7 @@ Public Class ccHealth
     ''' Class names other than these four leave the current values unchanged.
     ''' </summary>
     Private Sub btn_AutoFill_Click(sender As Object, e As EventArgs) Handles btn_AutoFill.Click
-        Dim classString As String = Core.GetGlobalStringOfClassControl("ClassName")
+        Dim classString As String = Core.GetGlobalStringOfClassControl("General")
         Select Case classString
             Case "Fighter"
                 Me.nup_HPFirstLevel.Value = 12

@@ -5,6 +5,26 @@ Public Class ccKeyAbilities
     Private Combos As List(Of String)
     Private PreventUpdate As Boolean
 
+    Public Sub New()
+        ccName = "Key Abilities"
+    End Sub
+
+    Public Overrides Sub Init()
+        Abilities = New String() {"Strength", "Constitution", "Dexterity", "Intelligence", "Wisdom", "Charisma"}
+        Combos = New List(Of String)(New String() {"cb_PrimaryAbility", "cb_SecondaryAbility", "cb_TertiaryAbility"})
+        For Each cbX As String In Combos
+            With CType(Me.Controls.Find(cbX, False)(0), ComboBox)
+                .Items.Add(My.Resources.Str_NoneSelected)
+                .Items.AddRange(Abilities)
+            End With
+        Next
+        MyBase.Init()
+    End Sub
+
+    Public Overrides Sub InitClear()
+        cb_PrimaryAbility.Text = My.Resources.Str_NoneSelected
+    End Sub
+
     Public Overrides Function ToHTML(ByVal tHTML As String) As String
         Dim tText As String
 
@@ -18,7 +38,7 @@ Public Class ccKeyAbilities
         ' C".
         If cb_SecondaryAbility.Text <> My.Resources.Str_NoneSelected Then
             If cb_TertiaryAbility.Text = My.Resources.Str_NoneSelected Then
-                tText &= My.Resources.str_or & cb_SecondaryAbility.Text
+                tText &= " " & My.Resources.str_or & " " & cb_SecondaryAbility.Text
             Else
                 tText &= " " & My.Resources.str_and & " " & cb_SecondaryAbility.Text & ", " & My.Resources.str_or & " " & cb_TertiaryAbility.Text
             End If

@@ -2,6 +2,20 @@ Public Class ccPowerSource
 
     Inherits ClassControl
 
+    Public Sub New()
+        ccName = "Power Source"
+    End Sub
+
+    Public Overrides Sub Init()
+        ListToComboBox(cb_PowerSource, GetListFromTextFile(PowerSourcesFile))
+        cb_PowerSource.Items.Add("Choose an Option")
+        MyBase.Init()
+    End Sub
+
+    Public Overrides Sub InitClear()
+        cb_PowerSource.Text = "Choose an Option"
+    End Sub
+
     Public Overrides Function ToXML(ByVal XMLBuilder As XMLHandler) As XMLHandler
 
         XMLBuilder.AddClassControl(ccName)

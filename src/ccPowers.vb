@@ -99,7 +99,7 @@ Public Class ccPowers
 
             ' Class name and level are set on this local copy for rendering only; the card's
             ' stored XML is not reassigned.
-            xml.SetPowerClassName(Core.GetGlobalStringOfClassControl("ClassName"))
+            xml.SetPowerClassName(Core.GetGlobalStringOfClassControl("General"))
             xml.SetPowerLevel(Level)
 
             If imprint = PowerFrequency Then
@@ -139,8 +139,7 @@ Public Class ccPowers
 
 
     ''' <summary>
-    ''' All three boxes come from the same powerbox resource, and each fills a different
-    ''' placeholder.
+    ''' All three boxes come from the same powerbox resource and fill its placeholders.
     ''' </summary>
     Public Overrides Function ToHTML(ByVal tHTML As String) As String
         'We are going to start with the 3 templates
@@ -178,12 +177,12 @@ Public Class ccPowers
             If EncounterPowers.Length = 0 Then
                 powerboxtemplate_Encounter = ""
             End If
-            powerboxtemplate_Encounter = powerboxtemplate_Encounter.Replace("CLASSPOWERS-ENCOUNTER-DATA", EncounterPowers)
+            powerboxtemplate_Encounter = powerboxtemplate_Encounter.Replace("DATA0", EncounterPowers)
 
             If DailyPowers.Length = 0 Then
                 powerboxtemplate_Daily = ""
             End If
-            powerboxtemplate_Daily = powerboxtemplate_Daily.Replace("CLASSPOWERS-DAILY-DATA", DailyPowers)
+            powerboxtemplate_Daily = powerboxtemplate_Daily.Replace("DATA0", DailyPowers)
 
             uniqueName = ""
 
@@ -219,7 +218,7 @@ Public Class ccPowers
             powerboxtemplate_Encounter = powerboxtemplate_Encounter.Replace("PARSE3BACKOFF", "")
             ClassPowersTemplate = ClassPowersTemplate.Replace("ENCOUNTERPOWERTITLE3PARSE", "")
         Else
-            powerboxtemplate_Encounter = powerboxtemplate_Encounter.Replace("PARSE3", uniqueName)
+            powerboxtemplate_Encounter = powerboxtemplate_Encounter.Replace("PARSE2", uniqueName)
             ClassPowersTemplate = ClassPowersTemplate.Replace("ENCOUNTERPOWERTITLE3PARSE", powerboxtemplate_Encounter)
         End If
 
@@ -234,7 +233,7 @@ Public Class ccPowers
             powerboxtemplate_Daily = powerboxtemplate_Daily.Replace("PARSE4BACKOFF", "")
             ClassPowersTemplate = ClassPowersTemplate.Replace("DAILYPOWERTITLE4PARSE", "")
         Else
-            powerboxtemplate_Daily = powerboxtemplate_Daily.Replace("PARSE4", uniqueName)
+            powerboxtemplate_Daily = powerboxtemplate_Daily.Replace("PARSE2", uniqueName)
             ClassPowersTemplate = ClassPowersTemplate.Replace("DAILYPOWERTITLE4PARSE", powerboxtemplate_Daily)
         End If
 

@@ -6,6 +6,30 @@ Public Class ccRole
     Dim Combos As List(Of String)
     Dim PreventUpdate As Boolean
 
+    Public Sub New()
+        ccName = "Role"
+    End Sub
+
+    ''' <summary>
+    ''' Every text the change handler sets is an item of each drop-down list.
+    ''' </summary>
+    Public Overrides Sub Init()
+        Roles = New String() {"Controller", "Defender", "Leader", "Striker"}
+        Combos = New List(Of String)(New String() {"cb_PrimaryRole", "cb_SecondaryRole", "cb_TertiaryRole"})
+        cb_PrimaryRole.Items.Add("Choose a Role")
+        cb_SecondaryRole.Items.Add("Sub-Role")
+        cb_TertiaryRole.Items.Add("Sub-Role")
+        For Each Combo As ComboBox In New ComboBox() {cb_PrimaryRole, cb_SecondaryRole, cb_TertiaryRole}
+            Combo.Items.Add("Choose an Option")
+            Combo.Items.AddRange(Roles)
+        Next
+        MyBase.Init()
+    End Sub
+
+    Public Overrides Sub InitClear()
+        cb_PrimaryRole.Text = "Choose a Role"
+    End Sub
+
     Public Overrides Function ToXML(ByVal XMLBuilder As XMLHandler) As XMLHandler
 
         XMLBuilder.AddClassControl(ccName)

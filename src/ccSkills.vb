@@ -3,6 +3,16 @@ Public Class ccSkills
     Private Skills() As String
     Private PreventUpdate As Boolean
 
+    Public Sub New()
+        ccName = "Skills"
+    End Sub
+
+    Public Overrides Sub Init()
+        ListToCheckedListBox(clb_AutoSkills, GetListFromTextFile(SkillsFile))
+        ListToCheckedListBox(clb_TrainedSkills, GetListFromTextFile(SkillsFile))
+        MyBase.Init()
+    End Sub
+
     Overrides Function ToXML(ByVal XMLBuilder As XMLHandler) As XMLHandler
 
         XMLBuilder.AddClassControl(ccName)
