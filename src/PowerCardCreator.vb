@@ -173,6 +173,13 @@ FETCHED_POWER_ERROR:
                         Next c
                         textf.BuildText()
                         textf.SaveText(osf.FileName)
+                    Case "HTML"
+                        ' Each tile's card page (Tag(0)), one after the other.
+                        Dim htmlf As New StreamWriter(osf.FileName, False)
+                        For Each c As Control In flp_Powers.Controls
+                            htmlf.Write(c.Tag(0))
+                        Next c
+                        htmlf.Close()
                 End Select
             End If
         End If

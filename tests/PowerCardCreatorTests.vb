@@ -1,0 +1,67 @@
+Public Class PowerCardCreatorTests
+
+    Private Shared Function SavedPower(ByVal name As String, ByVal usage As String) As String
+        Dim file = TempFile(".4ep")
+        IO.File.WriteAllText(file, ClassCreatorTests.PowerXML(name, usage))
+        Return file
+    End Function
+
+    <Fact>
+    Public Sub ATileShowsTheSavedPowerColouredByUsage()
+        Prepare()
+        Dim file = SavedPower("Fire Burst", "Encounter")
+        Dim tile = Core.PowerCardCreatorWindow.CreateFetchedPowerControl(file)
+        Assert.Equal("Wizard Attack 1" & Chr(13) & "Fire Burst", tile.Text)
+        Assert.Equal(Drawing.ColorTranslator.FromHtml(_4eClassCreator.My.Settings.UIEncounterAndDailyColor), tile.BackColor)
+        Assert.Equal(IO.File.ReadAllText(file), tile.Tag(1))
+        Dim card As String = tile.Tag(0)
+        Assert.Contains("Fire Burst", card)
+        Assert.Contains("Intelligence(+2", card)
+        Assert.Null(Placeholder(Shown(card)))
+        Assert.DoesNotContain("<!-- PR_", card)
+    End Sub
+
+    <Fact>
+    Public Sub AFileThatIsNoPowerGivesNoTile()
+        Prepare()
+        Dim file = TempFile(".4ep")
+        IO.File.WriteAllText(file, "not a power")
+        Assert.Null(Core.PowerCardCreatorWindow.CreateFetchedPowerControl(file))
+    End Sub
+
+    <Fact>
+    Public Sub TextExportHoldsEveryPower()
+        Prepare()
+        Dim text As New TextHandler
+        text.NewText()
+        text.AddElement(ClassCreatorTests.PowerXML("Fire Burst", "Encounter"))
+        text.AddElement(ClassCreatorTests.PowerXML("Magic Missile", "At-Will"))
+        text.BuildText()
+        Dim file = TempFile(".txt")
+        text.SaveText(file)
+        Dim saved = IO.File.ReadAllText(file)
+        Assert.True(saved.IndexOf("Fire Burst") < saved.IndexOf("Magic Missile"))
+        Assert.Contains("<b>At-Will</b> Arcane; Fire; Implement", saved)
+        Assert.Null(Placeholder(Shown(saved)))
+    End Sub
+
+    <Fact>
+    Public Sub PDFExportStartsANewPageWhenOneIsFull()
+        Prepare()
+        Dim card = Core.PowerXMLToPowerCardHTML(SavedPower("Fire Burst", "Daily"))
+        Dim image = Core.ImageFromHTML(card)
+        ' The engine stand-in sizes the page to Mono's 100x100 browser, giving an 80x70 card: ten
+        ' rows of six fit an A4 page.
+        Assert.Equal(New Drawing.Size(80, 70), image.Size)
+        Dim pdf As New PDFHandler
+        pdf.NewPDF()
+        For i As Integer = 1 To 61
+            pdf.AddElement(image)
+        Next
+        pdf.BuildPDF()
+        Dim file = TempFile(".pdf")
+        pdf.SavePDF(file)
+        Dim document = PdfSharp.Pdf.IO.PdfReader.Open(file, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
+        Assert.Equal(2, document.PageCount)
+    End Sub
+End Class
