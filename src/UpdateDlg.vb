@@ -20,12 +20,12 @@ Public Class NewVersionDialog
         txt_Changelog.Select(0, 0)
     End Sub
     Private Sub btn_Cancel_Click(sender As Object, e As EventArgs) Handles btn_Cancel.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub btn_Update_Click(sender As Object, e As EventArgs) Handles btn_Update.Click
         Shell("Launcher.exe", AppWinStyle.MaximizedFocus)
-        Me.Dispose()
+        Me.Close()
     End Sub
 End Class
 Public Class NoScollFlowControlPanel : Inherits FlowLayoutPanel
