@@ -152,7 +152,7 @@ Public Class UploadWindow
     End Sub
 
     Private Sub SendClassXML(ByVal pXML As String)
-        Dim fileUri As New Uri("https://www.uploadhub.example/Upload2.php")
+        Dim fileUri As New Uri(My.Settings.UploadURL)
 
         lbl_ProgressText.Text = "Contacting server..."
         pb_Progress.Value = 10

@@ -10,7 +10,7 @@ Dim remoteStream As System.IO.Stream
 Dim sr As System.IO.StreamReader
 
 Dim webpageContent As String = ""
-        request = WebRequest.Create("http://versions.example/4evercheck.php")
+        request = WebRequest.Create(My.Settings.VersionCheckURL)
 request.Method = "GET"
 request.Credentials = CredentialCache.DefaultCredentials
 

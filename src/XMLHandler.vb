@@ -50,8 +50,8 @@ Public Class XMLHandler
         XMLRoot.AppendChild(E_Email)
 
         Dim E_Password As XmlElement
-        E_Password = XMLData.CreateElement("email")
-        E_Password.InnerText = Email
+        E_Password = XMLData.CreateElement("password")
+        E_Password.InnerText = Password
         XMLRoot.AppendChild(E_Password)
 
         Dim Frag_XML As XmlDocumentFragment

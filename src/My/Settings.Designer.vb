@@ -45,6 +45,24 @@ Namespace My
         
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://versions.example/4evercheck.php")>  _
+        Public ReadOnly Property VersionCheckURL() As String
+            Get
+                Return CType(Me("VersionCheckURL"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.uploadhub.example/Upload2.php")>  _
+        Public ReadOnly Property UploadURL() As String
+            Get
+                Return CType(Me("UploadURL"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("#619869")>  _
         Public ReadOnly Property UIAtWillColor() As String
             Get
