@@ -145,7 +145,6 @@ Partial Class UploadWindow
         Me.Label5.Size = New System.Drawing.Size(57, 13)
         Me.Label5.TabIndex = 11
         Me.Label5.Text = "Password:"
-        Me.Label5.Visible = False
         '
         'txt_Password
         '
@@ -157,7 +156,6 @@ Partial Class UploadWindow
         Me.txt_Password.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.txt_Password.Size = New System.Drawing.Size(450, 21)
         Me.txt_Password.TabIndex = 10
-        Me.txt_Password.Visible = False
         '
         'TextTimer
         '
