@@ -133,7 +133,7 @@ Public Class XMLHandler
     Sub AddControlDataString(ByVal Control As Control)
         Dim NewControl As XmlElement
         NewControl = XMLData.CreateElement(Control.Name)
-        NewControl.InnerText = Control.Text.Replace(vbCrLf, "{BR}")
+        NewControl.InnerText = Control.Text.Replace(vbCrLf, "{BR}").Replace(vbLf, "{BR}")
         ' Setting IsEmpty writes the element as a self-closing tag instead of an open and close
         ' pair.
         If NewControl.InnerText.Length = 0 Then
@@ -183,12 +183,12 @@ Public Class XMLHandler
             XTreeNode.SetAttribute("text", TreeNode.Text)
             ' Line breaks stored as {BR} are turned back into CRLF by GetTreeViewForControl when
             ' the file is read.
-            XTreeNode.SetAttribute("tag", CStr(TreeNode.Tag).Replace(vbCrLf, "{BR}"))
+            XTreeNode.SetAttribute("tag", CStr(TreeNode.Tag).Replace(vbCrLf, "{BR}").Replace(vbLf, "{BR}"))
             For Each SubNode As TreeNode In TreeNode.Nodes
                 Dim XSubNode As XmlElement
                 XSubNode = XMLData.CreateElement("treesubnode")
                 XSubNode.SetAttribute("text", SubNode.Text)
-                XSubNode.SetAttribute("tag", CStr(SubNode.Tag).Replace(vbCrLf, "{BR}"))
+                XSubNode.SetAttribute("tag", CStr(SubNode.Tag).Replace(vbCrLf, "{BR}").Replace(vbLf, "{BR}"))
                 XTreeNode.AppendChild(XSubNode)
             Next
             MainNode.AppendChild(XTreeNode)

@@ -739,9 +739,10 @@ Public Class pcAttackPrimary
 
     Private Sub btn_ClassModifier_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ClassModifierEffect.Click, btn_ClassModifierHit.Click, btn_ClassModifierMiss.Click, btn_ClassModifierSustain.Click
         Dim tCMH As New ClassModifierHelper
-        ' The designer sets Tag on each button to "Hit", "Miss", "Effect" or "Sustain", and that
-        ' Tag picks which name/effect pair the dialog edits.
-        tCMH.WhichModifier = sender.tag
+        ' The button's name ends in "Hit", "Miss", "Effect" or "Sustain", as its designer Tag does,
+        ' and picks which name/effect pair the dialog edits. The Tag itself can't serve: disabling
+        ' the panel keeps each control's Enabled state there.
+        tCMH.WhichModifier = sender.Name.Substring("btn_ClassModifier".Length)
         Select Case tCMH.WhichModifier
             Case "Hit"
                 tCMH.ModifierData_Name = ClassModifierHit_Name
