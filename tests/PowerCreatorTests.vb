@@ -117,4 +117,58 @@ Public Class PowerCreatorTests
         Assert.Null(Placeholder(Shown(html)))
         Assert.DoesNotContain("<!-- PR_", html)
     End Sub
+
+    <Fact>
+    Public Sub PanelsSwitchTheirFieldsAsTheCodeSays()
+        Prepare()
+        Dim editor As New PowerCreator
+        editor.Show()
+        editor.DoNew()
+        Dim action = Panel(Of pcAction)(editor)
+        Assert.False(action.txt_Trigger.Enabled)
+        action.cb_Action.Text = "Opportunity Action (Trigger)"
+        Assert.True(action.txt_Trigger.Enabled)
+        Dim attack = Panel(Of pcAttackPrimary)(editor)
+        attack.cb_AttackType.Text = "Pull"
+        Assert.Equal({"Shift", "Jump"}, attack.cb_AttackSubtype.Items.Cast(Of String))
+        attack.cb_AttackType.Text = "Other"
+        Assert.False(attack.cb_AttackSubtype.Enabled)
+        attack.cb_NotAnAttack.Checked = True
+        Assert.False(attack.txt_HitDetails.Enabled)
+        Assert.False(attack.cb_Defense.Enabled)
+        ' A disabled attack leaves the preview; enabled, it shows.
+        Dim tertiary = Panel(Of pcAttackTertiary)(editor)
+        tertiary.txt_HitDetails.Text = "Tertiary hit"
+        Assert.True(tertiary.isDisabled)
+        Assert.DoesNotContain("Tertiary hit", Preview(editor))
+        tertiary.ToggleEnable()
+        Assert.Contains("Tertiary hit", Preview(editor))
+        editor.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ClassModifierOfAnAttackThatWasDisabledShowsInItsBox()
+        Prepare()
+        Dim editor As New PowerCreator
+        editor.Show()
+        editor.DoNew()
+        Dim secondary = Panel(Of pcAttackSecondary)(editor)
+        secondary.ToggleEnable()
+        secondary.txt_Miss.Text = "Half damage."
+        ' The dialog is modal: a timer answers it as a user would.
+        Dim answer As New Timer With {.Interval = 200}
+        AddHandler answer.Tick, Sub()
+                                    For Each helper In Windows.Forms.Application.OpenForms.OfType(Of ClassModifierHelper)().ToList()
+                                        answer.Stop()
+                                        helper.txt_Name.Text = "Iron Grip"
+                                        helper.txt_Effect.Text = "Push 1 square."
+                                        helper.btn_OK.PerformClick()
+                                    Next
+                                End Sub
+        answer.Start()
+        secondary.btn_ClassModifierMiss.PerformClick()
+        Dim html = Preview(editor)
+        editor.Close()
+        Assert.Contains("<i>Iron Grip: </i>Push 1 square.", html)
+    End Sub
 End Class

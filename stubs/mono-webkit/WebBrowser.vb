@@ -1,9 +1,9 @@
 ' Stand-in for Mono's WebKit browser engine, which this machine lacks. With MONO_BROWSER_ENGINE=webkit,
 ' System.Windows.Forms.WebBrowser takes its engine from the assembly "mono-webkit", type
 ' Mono.WebKit.WebBrowser. This engine keeps the page it is given (DocumentText, Document.Write),
-' offers a document whose body is as large as the control, raises LoadFinished when a page is set so
-' that WebBrowser.Document becomes available, and draws nothing: images of a page come out blank at
-' that size.
+' offers a document whose body is as large as the control, raises LoadFinished when a page is set or
+' reloaded so that WebBrowser.Document becomes available, and draws nothing: images of a page come
+' out blank at that size.
 ' Visual Basic can't declare IWebBrowser's CreateNewWindow event, whose delegate returns a value, so
 ' the engine is a transparent proxy: one proxy answers as the engine, its document and its elements.
 Imports System.Reflection
@@ -55,8 +55,9 @@ Namespace Mono.WebKit
                     Result = GetTransparentProxy()
                 Case "get_OuterHTML", "get_InnerHTML"
                     Result = Page
-                Case "set_OuterHTML", "set_InnerHTML", "Write", "Render"
-                    Page = CallMsg.Args(0)
+                Case "set_OuterHTML", "set_InnerHTML", "Write", "Render", "Reload"
+                    ' A page set or reloaded (WebBrowser.Refresh) has finished loading at once.
+                    If CallMsg.MethodName <> "Reload" Then Page = CallMsg.Args(0)
                     If LoadFinished IsNot Nothing Then LoadFinished(GetTransparentProxy(), New LoadFinishedEventArgs("about:blank"))
                 Case "get_ScrollWidth", "get_ClientWidth", "get_OffsetWidth"
                     Result = Width
