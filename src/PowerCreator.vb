@@ -129,14 +129,15 @@ Public Class PowerCreator
     End Sub
 
     Private Sub CommitMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' Commit only hides the form; Discard also disables it, so Enabled is the only thing that
-        ' tells the two outcomes apart.
-        Me.Hide()
+        ' Commit only closes the form; Discard also disables it, so Enabled is the only thing that
+        ' tells the two outcomes apart. Under Mono, hiding a modal form would not end ShowDialog.
+        Me.Close()
     End Sub
 
     Private Sub DiscardMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Closed first: Mono ignores closing a disabled form.
+        Me.Close()
         Me.Enabled = False
-        Me.Hide()
     End Sub
 
     Public Sub LoadPowerFromFile(ByVal filename As String)
