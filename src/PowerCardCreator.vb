@@ -64,11 +64,11 @@ Public Class PowerCardCreator
         l.Margin = New System.Windows.Forms.Padding(4, 0, 0, 4)
         ' Add behaviour and return
         AddHandler l.Click, AddressOf fControlClick
-        ' A usage other than these three keeps the label's default back colour.
+        ' Encounter and Daily share a colour. Any other usage keeps the label's default back colour.
         Select Case Usage
             Case "At-Will"
                 l.BackColor = System.Drawing.ColorTranslator.FromHtml(My.Settings.UIAtWillColor)
-            Case "Encounter"
+            Case "Encounter", "Daily"
                 l.BackColor = System.Drawing.ColorTranslator.FromHtml(My.Settings.UIEncounterAndDailyColor)
             Case "Utility"
                 l.BackColor = System.Drawing.ColorTranslator.FromHtml(My.Settings.UIUtilityColor)

@@ -13,6 +13,8 @@ Public Class PowerCardCreatorTests
         Dim tile = Core.PowerCardCreatorWindow.CreateFetchedPowerControl(file)
         Assert.Equal("Wizard Attack 1" & Chr(13) & "Fire Burst", tile.Text)
         Assert.Equal(Drawing.ColorTranslator.FromHtml(_4eClassCreator.My.Settings.UIEncounterAndDailyColor), tile.BackColor)
+        Dim daily = Core.PowerCardCreatorWindow.CreateFetchedPowerControl(SavedPower("Brute Strike", "Daily"))
+        Assert.Equal(tile.BackColor, daily.BackColor)
         Assert.Equal(IO.File.ReadAllText(file), tile.Tag(1))
         Dim card As String = tile.Tag(0)
         Assert.Contains("Fire Burst", card)
