@@ -31,8 +31,8 @@ Public Class PDFHandler
     Public Sub NewPDF()
         PDF = New PdfDocument()
         Elements = New List(Of Image)()
-        ' The layout follows the page that AddPage makes, in points, which are the pixels of the
-        ' 72 dpi card images.
+        ' The layout follows the page that AddPage makes, in points; each card takes as many points
+        ' as it has pixels.
         Dim DefaultPage As New PdfPage
         PageSize = New Size(DefaultPage.Width.Point, DefaultPage.Height.Point)
         Margins = New Size(28, 28)

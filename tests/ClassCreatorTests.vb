@@ -73,14 +73,7 @@ Public Class ClassCreatorTests
         Dim all As New Dictionary(Of String, String)
         For Each cc As ClassControl In editor.flp_ClassControls.Controls
             For Each c As Control In cc.Controls
-                Dim value As String = Nothing
-                If TypeOf c Is TextBox OrElse TypeOf c Is ComboBox Then value = c.Text
-                If TypeOf c Is NumericUpDown Then value = CType(c, NumericUpDown).Value.ToString
-                If TypeOf c Is TrackBar Then value = CType(c, TrackBar).Value.ToString
-                If TypeOf c Is CheckedListBox Then value = String.Join(",", CType(c, CheckedListBox).CheckedItems.Cast(Of String))
-                If TypeOf c Is TreeView Then value = String.Join("|", CType(c, TreeView).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text & ":" & n.Tag & ":" & String.Join("/", n.Nodes.Cast(Of TreeNode).Select(Function(s) s.Text & ":" & s.Tag))))
-                If TypeOf c Is FlowLayoutPanel Then value = String.Join(",", c.Controls.Cast(Of ccPowers_PowerControl).Select(Function(p) p.XML))
-                If value IsNot Nothing Then all(cc.ccName & "." & c.Name) = value
+                If FieldValue(c) IsNot Nothing Then all(cc.ccName & "." & c.Name) = FieldValue(c)
             Next
         Next
         Return all

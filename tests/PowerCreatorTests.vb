@@ -60,12 +60,7 @@ Public Class PowerCreatorTests
         Dim all As New Dictionary(Of String, String)
         For Each pc As PowerControl In editor.flp_PowerControls.Controls
             For Each c As Control In pc.Controls
-                Dim value As String = Nothing
-                If TypeOf c Is TextBox OrElse TypeOf c Is ComboBox Then value = c.Text
-                If TypeOf c Is CheckBox Then value = CType(c, CheckBox).Checked.ToString
-                If TypeOf c Is TrackBar Then value = CType(c, TrackBar).Value.ToString
-                If TypeOf c Is CheckedListBox Then value = String.Join(",", CType(c, CheckedListBox).CheckedItems.Cast(Of String))
-                If value IsNot Nothing Then all(pc.pcName & "." & c.Name) = value
+                If FieldValue(c) IsNot Nothing Then all(pc.pcName & "." & c.Name) = FieldValue(c)
             Next
             all(pc.pcName & ".isDisabled") = pc.isDisabled.ToString
             If TypeOf pc Is pcAttackPrimary Then all(pc.pcName & ".HitName") = CType(pc, pcAttackPrimary).ClassModifierHit_Name

@@ -38,4 +38,18 @@ Module TestSetup
         Dim m = Regex.Match(text, "\[(pg_\w+|pk_\w+|pc_\w+|attack\w*|attackroll:text|target|target:\w+|sustain|primary|divider|hit|miss|effect|name|alternate|classmodifier\w*)\]|\{\w+_SingleClass\}")
         Return If(m.Success, m.Value, Nothing)
     End Function
+
+    ''' <summary>
+    ''' What a user set in a field, or Nothing for a control that holds no value.
+    ''' </summary>
+    Function FieldValue(ByVal c As Control) As String
+        If TypeOf c Is TextBox OrElse TypeOf c Is ComboBox Then Return c.Text
+        If TypeOf c Is CheckBox Then Return CType(c, CheckBox).Checked.ToString
+        If TypeOf c Is TrackBar Then Return CType(c, TrackBar).Value.ToString
+        If TypeOf c Is NumericUpDown Then Return CType(c, NumericUpDown).Value.ToString
+        If TypeOf c Is CheckedListBox Then Return String.Join(",", CType(c, CheckedListBox).CheckedItems.Cast(Of String))
+        If TypeOf c Is TreeView Then Return String.Join("|", CType(c, TreeView).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text & ":" & n.Tag & ":" & String.Join("/", n.Nodes.Cast(Of TreeNode).Select(Function(s) s.Text & ":" & s.Tag))))
+        If TypeOf c Is FlowLayoutPanel Then Return String.Join(",", c.Controls.Cast(Of ccPowers_PowerControl).Select(Function(p) p.XML))
+        Return Nothing
+    End Function
 End Module
