@@ -24,6 +24,17 @@ Public Class PowerCardCreatorTests
     End Sub
 
     <Fact>
+    Public Sub ACardTemplateTakesItsStylesheetFromBesideIt()
+        Prepare()
+        Dim template = TempFile(".4ect")
+        IO.File.WriteAllText(template, "<p>[pg_Name] on a custom card</p>")
+        IO.File.WriteAllText(IO.Path.ChangeExtension(template, ".css"), ".custom {color: navy;}")
+        Dim card As String = Core.PowerXMLToPowerCardHTML(SavedPower("Fire Burst", "Encounter"), template)
+        Assert.Contains("<style>.custom {color: navy;}</style>", card)
+        Assert.Contains("<p>Fire Burst on a custom card</p>", card)
+    End Sub
+
+    <Fact>
     Public Sub AFileThatIsNoPowerGivesNoTile()
         Prepare()
         Dim file = TempFile(".4ep")

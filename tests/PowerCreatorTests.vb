@@ -166,4 +166,18 @@ Public Class PowerCreatorTests
         editor.Close()
         Assert.Contains("<i>Iron Grip: </i>Push 1 square.", html)
     End Sub
+
+    <Fact>
+    Public Sub InlineCSSPutsTheStylesInPlaceOfTheClasses()
+        Prepare()
+        Dim editor As New PowerCreator
+        editor.Show()
+        editor.DoNew()
+        FillPower(editor, "Fire Burst", "Encounter")
+        Dim page = New HTMLHandler(Preview(editor).Replace(PowerHTMLCSSEmbeddedPath, PowerHTMLCSSInlinePath)).GetInlineCSSHTML()
+        editor.Close()
+        Assert.DoesNotContain("class=", page)
+        ' A header with two classes takes the rules of both.
+        Assert.Contains("style=""color: white; padding: 3px 6px; background-color: #4D4D4F;background-color: #961334;""", page)
+    End Sub
 End Class
