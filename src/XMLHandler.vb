@@ -133,7 +133,7 @@ Public Class XMLHandler
     Sub AddControlDataString(ByVal Control As Control)
         Dim NewControl As XmlElement
         NewControl = XMLData.CreateElement(Control.Name)
-        NewControl.InnerText = Control.Text.Replace(vbCrLf, "{BR}").Replace(vbLf, "{BR}")
+        NewControl.InnerText = BRMarkers(Control.Text)
         ' Setting IsEmpty writes the element as a self-closing tag instead of an open and close
         ' pair.
         If NewControl.InnerText.Length = 0 Then
@@ -183,12 +183,12 @@ Public Class XMLHandler
             XTreeNode.SetAttribute("text", TreeNode.Text)
             ' Line breaks stored as {BR} are turned back into CRLF by GetTreeViewForControl when
             ' the file is read.
-            XTreeNode.SetAttribute("tag", CStr(TreeNode.Tag).Replace(vbCrLf, "{BR}").Replace(vbLf, "{BR}"))
+            XTreeNode.SetAttribute("tag", BRMarkers(CStr(TreeNode.Tag)))
             For Each SubNode As TreeNode In TreeNode.Nodes
                 Dim XSubNode As XmlElement
                 XSubNode = XMLData.CreateElement("treesubnode")
                 XSubNode.SetAttribute("text", SubNode.Text)
-                XSubNode.SetAttribute("tag", CStr(SubNode.Tag).Replace(vbCrLf, "{BR}").Replace(vbLf, "{BR}"))
+                XSubNode.SetAttribute("tag", BRMarkers(CStr(SubNode.Tag)))
                 XTreeNode.AppendChild(XSubNode)
             Next
             MainNode.AppendChild(XTreeNode)
@@ -389,5 +389,12 @@ Public Class XMLHandler
         End If
         CleanHTML = CleanHTML.Replace(vbCrLf, "")
         Return CleanHTML
+    End Function
+
+    ''' <summary>
+    ''' Line breaks as the file stores them: {BR} for each CRLF, or bare LF as Mono's text boxes give.
+    ''' </summary>
+    Private Function BRMarkers(ByVal text As String) As String
+        Return text.Replace(vbCrLf, "{BR}").Replace(vbLf, "{BR}")
     End Function
 End Class
