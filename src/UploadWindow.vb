@@ -89,7 +89,7 @@ Public Class UploadWindow
     End Sub
 
     Private Sub btn_Close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Close.Click
-        Dispose()
+        Close()
     End Sub
 
     Private Sub UploadComplete(ByVal sender As Object, ByVal e As System.Net.UploadFileCompletedEventArgs)
