@@ -9,6 +9,9 @@ port=${PORT:-8765}
 for project in src stubs/mono-webkit stubs/webserver stubs/opener; do
     dotnet build -v q --nologo "$here/$project" > /dev/null
 done
+# A file named by a relative path is found from the folder start.sh was called in.
+files=()
+for file in "$@"; do files+=("$(realpath -m -- "$file")"); done
 run=$(mktemp -d)
 cp -r "$here/src/bin/Debug/net48/." "$run/"
 sed -i -e "s#http://versions.example/#http://127.0.0.1:$port/#" -e "s#https://www.uploadhub.example/#http://127.0.0.1:$port/#" "$run/4eClassCreator.exe.config"
@@ -22,7 +25,7 @@ trap "kill $!" EXIT
 cd "$run"
 export MONO_IOMAP=all MONO_BROWSER_ENGINE=webkit MONO_PATH=$here/stubs/mono-webkit/bin/Debug/net48 OPENER_LOG=$here/opened.log PATH=$run:$PATH
 if [ -n "${DISPLAY:-}" ]; then
-    mono 4eClassCreator.exe "$@"
+    mono 4eClassCreator.exe "${files[@]}"
 else
-    xvfb-run -a -s "-screen 0 1280x1024x24" mono 4eClassCreator.exe "$@"
+    xvfb-run -a -s "-screen 0 1280x1024x24" mono 4eClassCreator.exe "${files[@]}"
 fi
