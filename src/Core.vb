@@ -79,10 +79,11 @@ Module Core
         RegisterClassControls()
     End Sub
     ''' <summary>
-    ''' Each CR and each LF becomes its own break, so "a" &amp; vbCrLf &amp; "b" gives "a&lt;br
-    ''' /&gt;&lt;br /&gt;b".
+    ''' A CRLF, a bare CR and a bare LF each become one break, so "a" &amp; vbCrLf &amp; "b" gives
+    ''' "a&lt;br /&gt;b".
     ''' </summary>
     Public Function CRtoBR(ByVal text As String) As String
+        text = text.Replace(vbCrLf, "<br />")
         text = text.Replace(Chr(13), "<br />")
         text = text.Replace(Chr(10), "<br />")
         Return text

@@ -50,8 +50,7 @@ Public Class HTMLHandler
             endIndex = BaseHTML.Length - startIndex
         End If
         ' endIndex is measured from startIndex, so the tag length is subtracted to get the content
-        ' length. For "ab<body x>" with no end tag: start 2, endIndex 8, Substring(7, 1) gives
-        ' ">".
+        ' length. For "ab<b>x</b>": start 2, endIndex 4, Substring(5, 1) gives "x".
         ret = BaseHTML.Substring(startIndex + startTag.Length, endIndex - startTag.Length).Trim
         Return ret
     End Function
@@ -113,8 +112,8 @@ Public Class HTMLHandler
     Public Function GetInlineCSSHTML() As String
         Dim FinalHTML As String = ""
         Try
-            Const tg1 As String = "<body"
-            FinalHTML = GetInnerText(tg1, "")
+            Const tg1 As String = "<body>"
+            FinalHTML = GetInnerText(tg1, "</body>")
             Dim i As Integer
             i = FinalHTML.IndexOf("class=")
             While i > 0

@@ -283,21 +283,21 @@ Public Class pcAttackPrimary
         If cb_AttackType.Text = "Other" And WhichAttack.Length = 0 Then 'this and the above statement are distinct
             tAttacks = ""
         Else
-            ' The combo text is compared against numbers here. "0" adds nothing and "2" becomes
-            ' "(+2".
+            ' The combo text is compared against numbers here. "0" adds nothing, "2" becomes
+            ' "(+2)" and "-2" becomes "(-2)".
             Select Case cb_AttackModifier.Text
                 Case "0"
                 Case Is < 0
-                    aAttackMod = "(" & cb_AttackModifier.Text.Substring(1)
+                    aAttackMod = "(" & cb_AttackModifier.Text & ")"
 
                 Case Is > 0
-                    aAttackMod = "(+" & cb_AttackModifier.Text
+                    aAttackMod = "(+" & cb_AttackModifier.Text & ")"
             End Select
 
             Select Case cb_DefenseModifier.Text
                 Case "0"
                 Case Is < 0
-                    aDefenseMod = " + " & cb_DefenseModifier.Text.Substring(1)
+                    aDefenseMod = " - " & cb_DefenseModifier.Text.Substring(1)
 
                 Case Is > 0
                     aDefenseMod = " + " & cb_DefenseModifier.Text
@@ -331,7 +331,7 @@ Public Class pcAttackPrimary
             End If
 
             ' Example: "Strength", modifier "2", "AC", two targets with separate rolls gives
-            ' "Strength(+2", three tabs, then "AC vs. Two Creatures (Separate Rolls)".
+            ' "Strength(+2)", three tabs, then "AC vs. Two Creatures (Separate Rolls)".
             tAttackRoll = cb_Attack.Text & aAttackMod & vbTab & vbTab & vbTab & cb_Defense.Text & aDefenseMod & numAttacks
             If cb_NotAnAttack.Checked Then
                 AttackStore = "Attack does not invoke an attack roll."

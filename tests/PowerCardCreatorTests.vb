@@ -18,7 +18,8 @@ Public Class PowerCardCreatorTests
         Assert.Equal(IO.File.ReadAllText(file), tile.Tag(1))
         Dim card As String = tile.Tag(0)
         Assert.Contains("Fire Burst", card)
-        Assert.Contains("Intelligence(+2", card)
+        Assert.Contains("Intelligence(+2)", card)
+        Assert.Contains("Half damage.<br />The target is slowed.", card)
         Assert.Null(Placeholder(Shown(card)))
         Assert.DoesNotContain("<!-- PR_", card)
     End Sub

@@ -39,7 +39,8 @@ Public Class PowerCreatorTests
         attack.cb_PerTarget.Checked = True
         attack.txt_Target.Text = "Each creature in the burst"
         attack.txt_HitDetails.Text = "2d6 + Intelligence modifier fire damage." & vbCrLf & "The target is dazed."
-        attack.txt_Miss.Text = "Half damage."
+        ' A line typed in Mono's text box ends in a bare LF.
+        attack.txt_Miss.Text = "Half damage." & vbLf & "The target is slowed."
         attack.txt_Effect.Text = "The burst creates a zone of fire."
         attack.cb_SustainAction.Text = "Minor"
         attack.txt_SustainEffect.Text = "The zone persists."
@@ -48,7 +49,9 @@ Public Class PowerCreatorTests
         Dim secondary = Panel(Of pcAttackSecondary)(editor)
         If secondary.isDisabled Then secondary.ToggleEnable()
         secondary.cb_Attack.Text = "Intelligence"
+        secondary.cb_AttackModifier.Text = "-2"
         secondary.cb_Defense.Text = "Fortitude"
+        secondary.cb_DefenseModifier.Text = "-1"
         secondary.txt_Target.Text = "The same target"
         secondary.txt_HitDetails.Text = "The target is knocked prone."
     End Sub
@@ -60,7 +63,8 @@ Public Class PowerCreatorTests
         Dim all As New Dictionary(Of String, String)
         For Each pc As PowerControl In editor.flp_PowerControls.Controls
             For Each c As Control In pc.Controls
-                If FieldValue(c) IsNot Nothing Then all(pc.pcName & "." & c.Name) = FieldValue(c)
+                ' A loaded line break is a CRLF, whichever way it was typed.
+                If FieldValue(c) IsNot Nothing Then all(pc.pcName & "." & c.Name) = FieldValue(c).Replace(vbCrLf, vbLf)
             Next
             all(pc.pcName & ".isDisabled") = pc.isDisabled.ToString
             If TypeOf pc Is pcAttackPrimary Then all(pc.pcName & ".HitName") = CType(pc, pcAttackPrimary).ClassModifierHit_Name
@@ -81,6 +85,7 @@ Public Class PowerCreatorTests
         editor.DoNew()
         FillPower(editor, "Fire Burst", "Encounter")
         Dim saved = Fields(editor)
+        Dim before = Preview(editor)
         Dim file = TempFile(".ptp")
         IO.File.WriteAllText(file, editor.GetPowerXML())
         editor.Close()
@@ -90,6 +95,7 @@ Public Class PowerCreatorTests
         loaded.DoNew()
         loaded.LoadPowerFromFile(file)
         Dim back = Fields(loaded)
+        Assert.Equal(before, Preview(loaded))
         loaded.Close()
         For Each field In saved
             Assert.Equal(field.Key & "=" & field.Value, field.Key & "=" & back(field.Key))
@@ -106,7 +112,7 @@ Public Class PowerCreatorTests
         FillPower(editor, "Fire Burst", "Encounter")
         Dim html = Preview(editor)
         editor.Close()
-        For Each value In {"Fire Burst", "Arcane; Fire; Implement", "Immediate Reaction (Trigger)", "Trained in Arcana", "Usable twice per encounter", "fire damage.<br /><br />The target is dazed.", "Staff of Fire", "The target is knocked prone.", "The zone persists."}
+        For Each value In {"Fire Burst", "Arcane; Fire; Implement", "Immediate Reaction (Trigger)", "Trained in Arcana", "Usable twice per encounter", "fire damage.<br />The target is dazed.", "Intelligence(+2)", "Intelligence(-2)", "Fortitude - 1", "Staff of Fire", "The target is knocked prone.", "The zone persists."}
             Assert.Contains(value, html)
         Next
         Assert.Null(Placeholder(Shown(html)))
@@ -177,6 +183,8 @@ Public Class PowerCreatorTests
         Dim page = New HTMLHandler(Preview(editor).Replace(PowerHTMLCSSEmbeddedPath, PowerHTMLCSSInlinePath)).GetInlineCSSHTML()
         editor.Close()
         Assert.DoesNotContain("class=", page)
+        Assert.StartsWith("<", page)
+        Assert.DoesNotContain("</body>", page)
         ' A header with two classes takes the rules of both.
         Assert.Contains("style=""color: white; padding: 3px 6px; background-color: #4D4D4F;background-color: #961334;""", page)
     End Sub
