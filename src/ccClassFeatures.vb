@@ -66,7 +66,7 @@ Public Class ccClassFeatures
     End Sub
 
     Public Overrides Function ToHTML(ByVal tHTML As String) As String
-        Dim featureList As String = "<b>"
+        Dim featureList As String = ""
         Dim featureHTML As String = ""
 
         ' Only top-level features and their direct children are written out.
@@ -81,7 +81,7 @@ Public Class ccClassFeatures
 
             featureList += CRtoBR(curNode.Tag)
 
-            featureHTML += curNode.Text & "</td></tr>"
+            featureHTML += "<tr><td>" & curNode.Text & "</td></tr>"
 
             For Each subChild As TreeNode In curNode.Nodes
                 featureList += "<div><b>" & subChild.Text & "</b></div>"
@@ -91,11 +91,9 @@ Public Class ccClassFeatures
 
         Next
 
-        If featureList.Length = 45 Then featureList = "None"
+        If featureList.Length = 0 Then featureList = "None"
 
-        If featureHTML.Length > 0 Then
-            featureHTML = featureHTML.Substring(0, featureHTML.Length - 2)
-        Else
+        If featureHTML.Length = 0 Then
             featureHTML = "<tr><td>-</td></tr>"
         End If
 

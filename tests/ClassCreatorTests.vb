@@ -61,6 +61,7 @@ Public Class ClassCreatorTests
         Dim feature As New TreeNode("Combat Challenge") With {.Tag = "Mark every enemy you attack." & vbCrLf & "Marked enemies take a penalty."}
         feature.Nodes.Add(New TreeNode("Combat Superiority") With {.Tag = "Add your Wisdom modifier."})
         features.tv_Features.Nodes.Add(feature)
+        features.tv_Features.Nodes.Add(New TreeNode("Fighter Weapon Talent") With {.Tag = "Choose a weapon style."})
         Section(Of ccPowers)(editor, "Level 1").flp_Powers.Controls.Add(Card("Cleave", "At-Will"))
         Section(Of ccPowers)(editor, "Level 1").flp_Powers.Controls.Add(Card("Brute Strike", "Daily"))
         Section(Of ccPowers)(editor, "Level 3").flp_Powers.Controls.Add(Card("Spinning Sweep", "Encounter"))
@@ -121,10 +122,18 @@ Public Class ClassCreatorTests
         Next
         ' The powers of a section come grouped by frequency: At-Will, Encounter, then Daily.
         Assert.True(html.IndexOf("Cleave") < html.IndexOf("Brute Strike"))
+        ' One summary row a feature, and every bold tag closed, so the page after the list isn't bold.
+        Assert.Contains("<table><tr><td>Combat Challenge</td></tr><tr><td>Fighter Weapon Talent</td></tr></table>", html)
+        Assert.Equal(Text.RegularExpressions.Regex.Matches(html, "<b>").Count, Text.RegularExpressions.Regex.Matches(html, "</b>").Count)
         Assert.Null(Placeholder(Shown(html)))
         For Each mark In {"<NAME />", "<FLAVOUR />", "<DESCRIPTION />", "<!-- ", "<!KEYABILITIES!>", "<DEFENSEBONUS />", "auth-", "#CLASSFEATURE", "ClassPowersHeader", "TITLE2PARSE", "TITLE3PARSE", "TITLE4PARSE", "DATA0", "PARSE2", "#TRAINEDSKILLS#", "#SKILLCOUNT#", "#CLASSSKILLS#"}
             Assert.DoesNotContain(mark, Shown(html))
         Next
+        ' A class without features shows the single "-" row and "None".
+        Section(Of ccClassFeatures)(editor).tv_Features.Nodes.Clear()
+        html = ClassHTML(editor)
+        Assert.Contains("<table><tr><td>-</td></tr></table>", html)
+        Assert.Contains("<h2>Class Features</h2>" & vbLf & "None", html)
     End Sub
 End Class
 
