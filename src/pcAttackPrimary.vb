@@ -194,7 +194,7 @@ Public Class pcAttackPrimary
         'this one is just as simple
         Dim tSustainBox As String = My.Resources.boxtemplate_html
         If TextOutput Then tSustainBox = My.Resources.textboxtemplate
-        Dim tEffect As String = txt_SustainEffect.Text
+        Dim tEffect As String = CRtoBR(txt_SustainEffect.Text)
         Dim tAction As String = cb_SustainAction.Text & " Action"
 
         Dim tClassModifier As String = CRtoBR(ClassmodifierSustain_Effect)

@@ -8,7 +8,7 @@ Public Class PowerCreatorTests
 
     ''' <summary>
     ''' Fills every panel: two attacks, keywords, a trigger action, prerequisites, a special and a
-    ''' multi-line hit text.
+    ''' multi-line hit text and sustain effect.
     ''' </summary>
     Friend Shared Sub FillPower(ByVal editor As PowerCreator, ByVal name As String, ByVal usage As String)
         Dim general = Panel(Of pcGeneral)(editor)
@@ -43,7 +43,7 @@ Public Class PowerCreatorTests
         attack.txt_Miss.Text = "Half damage." & vbLf & "The target is slowed."
         attack.txt_Effect.Text = "The burst creates a zone of fire."
         attack.cb_SustainAction.Text = "Minor"
-        attack.txt_SustainEffect.Text = "The zone persists."
+        attack.txt_SustainEffect.Text = "The zone persists." & vbLf & "It moves with you."
         attack.ClassModifierHit_Name = "Staff of Fire"
         attack.ClassModifierHit_Effect = "Add 1d6 fire damage."
         Dim secondary = Panel(Of pcAttackSecondary)(editor)
@@ -112,7 +112,7 @@ Public Class PowerCreatorTests
         FillPower(editor, "Fire Burst", "Encounter")
         Dim html = Preview(editor)
         editor.Close()
-        For Each value In {"Fire Burst", "Arcane; Fire; Implement", "Immediate Reaction (Trigger)", "Trained in Arcana", "Usable twice per encounter", "fire damage.<br />The target is dazed.", "Intelligence(+2)", "Intelligence(-2)", "Fortitude - 1", "Staff of Fire", "The target is knocked prone.", "The zone persists."}
+        For Each value In {"Fire Burst", "Arcane; Fire; Implement", "Immediate Reaction (Trigger)", "Trained in Arcana", "Usable twice per encounter", "fire damage.<br />The target is dazed.", "Intelligence(+2)", "Intelligence(-2)", "Fortitude - 1", "Staff of Fire", "The target is knocked prone.", "The zone persists.<br />It moves with you."}
             Assert.Contains(value, html)
         Next
         Assert.Null(Placeholder(Shown(html)))
