@@ -397,9 +397,9 @@ Public Class ccPowers_PowerControl
                                 "Enhanced Keywords (*.rkw)|*.rkw|" + _
                                 "Enhanced KeywordsPP (*.rkwpp)|*.rkwpp|" + _
                                 "Power XML (*.xml)|*.xml"
-            sfd_Export.ShowDialog()
+            Dim sfdresult = sfd_Export.ShowDialog()
 
-            If sfd_Export.FileName.Length > 0 Then
+            If sfd_Export.FileName.Length > 0 And sfdresult <> Windows.Forms.DialogResult.Cancel Then
                 xml.Commit(sfd_Export.FileName)
             End If
         End If
