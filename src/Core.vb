@@ -297,7 +297,7 @@ Module Core
         Dim s As New XMLHandler
         s.Load(filename)
         'Then load the html up and replace the keywords withthe loaded values
-        If Not s.LoadError Or theHTML Is Nothing Or theCSS Is Nothing Then
+        If Not (s.LoadError Or theHTML Is Nothing Or theCSS Is Nothing) Then
             For Each pc As PowerControl In PowerControls
                 pc.FromXML(s)
                 ' Each control replaces its own keywords in the output of the previous one, so

@@ -116,7 +116,7 @@ Public Class HTMLHandler
             FinalHTML = GetInnerText(tg1, "</body>")
             Dim i As Integer
             i = FinalHTML.IndexOf("class=")
-            While i > 0
+            While i >= 0
                 Dim styleName As String = ""
                 ' i + 7 skips "class=" and its opening quote, so the value must be in double
                 ' quotes; t is the closing quote.

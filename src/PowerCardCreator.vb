@@ -37,8 +37,8 @@ Public Class PowerCardCreator
         ' Create the power label
         xmlh = New XMLHandler
         xmlh.Load(filename)
-        ' On a load error the label is skipped and Nothing is returned. Both callers treat Nothing
-        ' as a failed power.
+        ' On a load error, or when the card template can't be read, the label is skipped and
+        ' Nothing is returned. Both callers treat Nothing as a failed power.
         If xmlh.LoadError Then GoTo FETCHED_POWER_ERROR
         l = New Label
         l.Name = "lbl_Name"
@@ -59,6 +59,7 @@ Public Class PowerCardCreator
         ' used for the text export. Changing the template later does not touch tiles already
         ' loaded.
         l.Tag = New String() {Core.PowerXMLToPowerCardHTML(filename, cardtemplate), Core.GetPowerXML(filename)}
+        If l.Tag(0) Is Nothing Then GoTo FETCHED_POWER_ERROR
         l.ForeColor = Color.White
         l.BorderStyle = BorderStyle.FixedSingle
         l.Margin = New System.Windows.Forms.Padding(4, 0, 0, 4)

@@ -11,6 +11,7 @@ Public Class TextHandler
     Public Sub NewText()
         ' Must run before AddElement, which needs the list.
         Elements = New List(Of String)
+        TextFile = ""
     End Sub
 
     ''' <summary>
@@ -61,7 +62,10 @@ Public Class TextHandler
             End While
             ' Drops the pipes after the marker: "PB||x" becomes "PBx".
             TextFile = TextFile.Remove(Position + 2, Pos - (Position + 2))
-            Position = TextFile.IndexOf("KW", Position + 2)
+            ' On to the next marker of either kind, so every power block is cleaned as well.
+            Dim NextKeywordBlock As Integer = TextFile.IndexOf("KW", Position + 2)
+            Position = TextFile.IndexOf("PB", Position + 2)
+            If NextKeywordBlock > 0 And (NextKeywordBlock < Position Or Position < 0) Then Position = NextKeywordBlock
         End While
 
         TextFile = TextFile.Replace("<1n|>", "")

@@ -36,9 +36,8 @@ Public Class UploadWindow
 
             TempFile = Path.GetTempFileName
             Dim Temp As String = Path.GetTempFileName
-            ' Takes the temp name up to its first dot and adds ".zip", so "tmp1A2.tmp" becomes
-            ' "tmp1A2.zip".
-            TempZipFile = Temp.Split("."c)(0) & ".zip"
+            ' Swaps the temp name's extension for ".zip", so "tmp1A2.tmp" becomes "tmp1A2.zip".
+            TempZipFile = Path.ChangeExtension(Temp, ".zip")
             ' GetTempFileName creates an empty file. Only its name is needed here, so the file is
             ' removed.
             File.Delete(Temp)

@@ -43,13 +43,13 @@ Public Class ccDefenseBonus
                     tStr = tStr & nup_Reflex.Value & " Reflex "
                 End If
             End If
-        End If
 
-        If Not nup_Will.Value = 0 Then
-            If nup_Will.Value > 0 Then
-                tStr = tStr & "+" & nup_Will.Value & " Will "
-            Else
-                tStr = tStr & nup_Will.Value & " Will "
+            If Not nup_Will.Value = 0 Then
+                If nup_Will.Value > 0 Then
+                    tStr = tStr & "+" & nup_Will.Value & " Will "
+                Else
+                    tStr = tStr & nup_Will.Value & " Will "
+                End If
             End If
         End If
 

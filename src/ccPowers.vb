@@ -150,6 +150,7 @@ Public Class ccPowers
         Dim uniqueName As String
 
         If Debug = True Then
+            Return tHTML
         Else
 
             'Load up the Class template

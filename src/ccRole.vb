@@ -11,7 +11,8 @@ Public Class ccRole
     End Sub
 
     ''' <summary>
-    ''' Every text the change handler sets is an item of each drop-down list.
+    ''' Every text the change handler sets is an item of each drop-down list: its placeholder or a
+    ''' role.
     ''' </summary>
     Public Overrides Sub Init()
         Roles = New String() {"Controller", "Defender", "Leader", "Striker"}
@@ -20,7 +21,6 @@ Public Class ccRole
         cb_SecondaryRole.Items.Add("Sub-Role")
         cb_TertiaryRole.Items.Add("Sub-Role")
         For Each Combo As ComboBox In New ComboBox() {cb_PrimaryRole, cb_SecondaryRole, cb_TertiaryRole}
-            Combo.Items.Add("Choose an Option")
             Combo.Items.AddRange(Roles)
         Next
         MyBase.Init()
@@ -93,13 +93,13 @@ Public Class ccRole
             For Each combobox As String In Combos
                 Combo = CType(Me.Controls.Find(combobox, False)(0), ComboBox)
 
-                ' A role already held by another combo is refused by resetting the sender, so the
-                ' earlier pick stays.
+                ' A role already held by another combo is refused by resetting the sender to its
+                ' placeholder, which the checks below know as unset.
                 If (Combo IsNot sender) And (Combo.Text = sender.Text) Then
                     ' Setting the sender's text raises this handler again; the flag keeps that
                     ' nested call out of the duplicate check.
                     PreventUpdate = True
-                    sender.text = "Choose an Option"
+                    sender.text = If(sender Is cb_PrimaryRole, "Choose a Role", "Sub-Role")
                     PreventUpdate = False
                 End If
             Next

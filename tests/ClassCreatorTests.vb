@@ -189,7 +189,9 @@ Public Class ClassCreatorJobTests
         Assert.True(role.cb_SecondaryRole.Enabled)
         Assert.False(role.cb_TertiaryRole.Enabled)
         role.cb_SecondaryRole.Text = "Leader"
-        Assert.Equal("Choose an Option", role.cb_SecondaryRole.Text)
+        Assert.Equal("Sub-Role", role.cb_SecondaryRole.Text)
+        Assert.False(role.cb_TertiaryRole.Enabled)
+        Assert.Equal("Leader", role.ToHTML("<!-- Role -->"))
         Dim abilities = ClassCreatorTests.Section(Of ccKeyAbilities)(editor)
         abilities.cb_PrimaryAbility.Text = "Wisdom"
         abilities.cb_SecondaryAbility.Text = "Wisdom"

@@ -33,6 +33,9 @@ Public Class PowerCardCreatorTests
         Dim card As String = Core.PowerXMLToPowerCardHTML(SavedPower("Fire Burst", "Encounter"), template)
         Assert.Contains("<style>.custom {color: navy;}</style>", card)
         Assert.Contains("<p>Fire Burst on a custom card</p>", card)
+        ' A template whose stylesheet is gone gives no card.
+        IO.File.Delete(IO.Path.ChangeExtension(template, ".css"))
+        Assert.Null(Core.PowerXMLToPowerCardHTML(SavedPower("Fire Burst", "Encounter"), template))
     End Sub
 
     <Fact>
@@ -57,6 +60,12 @@ Public Class PowerCardCreatorTests
         Assert.True(saved.IndexOf("Fire Burst") < saved.IndexOf("Magic Missile"))
         Assert.Contains("<b>At-Will</b> Arcane; Fire; Implement", saved)
         Assert.Null(Placeholder(Shown(saved)))
+        ' The same handler starts a new document afresh.
+        text.NewText()
+        text.AddElement(ClassCreatorTests.PowerXML("Magic Missile", "At-Will"))
+        text.BuildText()
+        text.SaveText(file)
+        Assert.DoesNotContain("Fire Burst", IO.File.ReadAllText(file))
     End Sub
 
     <Fact>
