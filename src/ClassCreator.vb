@@ -59,7 +59,7 @@ Public Class ClassCreator
             End With
         Next
         While flp_PowerScraps.Controls.Count > 0
-            flp_PowerScraps.Controls.RemoveAt(0)
+            flp_PowerScraps.Controls(0).Dispose()
         End While
         flp_ClassControls.Show()
     End Sub

@@ -261,6 +261,9 @@ Module Core
         bmRes.SetResolution(72, 72)
         Dim g As Graphics = Graphics.FromImage(bmRes)
         g.DrawImageUnscaled(bm, New Point(-10, -15))
+        g.Dispose()
+        bm.Dispose()
+        cp.Dispose()
         Return bmRes
     End Function
     ''' <summary>

@@ -139,10 +139,10 @@ Public Class HTMLHandler
                     For Each part As String In styleParts
                         For Each style As _structStyle In Styles
                             If part = style.Name Then
-                                ' Declarations are joined with nothing between them, so each rule
-                                ' must end with a semicolon. The first rule with a matching name
-                                ' wins, and unknown names add nothing.
-                                newStyle &= style.Style
+                                ' Each rule's declarations end with one semicolon, so the next
+                                ' rule's follow on. The first rule with a matching name wins, and
+                                ' unknown names add nothing.
+                                newStyle &= style.Style.TrimEnd(";"c) & ";"
                                 Exit For
                             End If
                         Next

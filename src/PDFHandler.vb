@@ -81,6 +81,8 @@ Public Class PDFHandler
                     gfx.DrawString(txt, fnt, brush, loc)
             End Select
         Next
+        ' Disposing the form's graphics finishes the form, so it can be drawn onto the page.
+        gfx.Dispose()
 
         Dim i As Integer = 0
         Dim c2 As Integer = 0
@@ -96,6 +98,7 @@ Public Class PDFHandler
                 y += 1
             End If
         Next
+        actualgfx.Dispose()
         Return Save
     End Function
     Public Sub BuildPDF()

@@ -7,7 +7,7 @@ Public Class PowerCardCreator
     ''' </summary>
     Public Sub DoNew()
         While flp_Powers.Controls.Count > 0
-            flp_Powers.Controls.RemoveAt(0)
+            flp_Powers.Controls(0).Dispose()
         End While
         cb_ExportFormat.Text = "Adobe PDF"
     End Sub

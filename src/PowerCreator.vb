@@ -190,7 +190,7 @@ Public Class PowerCreator
         Dim ofdresult As DialogResult = ofd.ShowDialog()
         If ofd.FileName.Length > 0 And My.Computer.FileSystem.FileExists(ofd.FileName) And ofdresult <> Windows.Forms.DialogResult.Cancel Then
             LoadPowerFromFile(ofd.FileName)
-        Else
+        ElseIf ofdresult <> Windows.Forms.DialogResult.Cancel Then
             MsgBox("Unable to open selected file.", MsgBoxStyle.Critical, Application.Name)
         End If
 

@@ -64,7 +64,7 @@ Public Class XMLHandler
 
         Dim E_Content As XmlElement
         E_Content = XMLData.CreateElement("content")
-        E_Content.InnerText = "<![CDATA[" & ClassHTML & "]]>"
+        E_Content.AppendChild(XMLData.CreateCDataSection(ClassHTML))
         XMLRoot.AppendChild(E_Content)
 
         Dim E_Hash As XmlElement
@@ -259,9 +259,8 @@ Public Class XMLHandler
         Try
             XMLData.XmlResolver = Nothing
             XMLData.Load(filename)
-            ' A declaration or other node placed before the root element makes this cast throw,
-            ' and the exception is caught as a load error.
-            XMLRoot = CType(XMLData.FirstChild, XmlElement)
+            ' The root element, after any declaration or comment placed before it.
+            XMLRoot = XMLData.DocumentElement
             If XMLRoot.Name = "entry" Then
                 RootID = "schemadata"
             ElseIf XMLRoot.Name = "power" Then
@@ -279,7 +278,7 @@ Public Class XMLHandler
         Try
             XMLData.XmlResolver = Nothing
             XMLData.LoadXml(xml)
-            XMLRoot = CType(XMLData.FirstChild, XmlElement)
+            XMLRoot = XMLData.DocumentElement
             If XMLRoot.Name = "entry" Then
                 RootID = "schemadata"
             ElseIf XMLRoot.Name = "power" Then

@@ -403,6 +403,7 @@ Public Class ccPowers_PowerControl
             If sfd_Export.FileName.Length > 0 And sfdresult <> Windows.Forms.DialogResult.Cancel Then
                 xml.Commit(sfd_Export.FileName)
             End If
+            sfd_Export.Dispose()
         End If
         xml.Close()
 
@@ -522,6 +523,8 @@ Public Class ccPowers_PowerControl
                     ' The drag image is copied from the screen pixels at the card's position, so
                     ' it shows whatever is visible there at that moment.
                     g.CopyFromScreen(Me.Parent.PointToScreen(Me.Location), New Point(0, 0), Me.Size, CopyPixelOperation.SourceCopy)
+                    g.Dispose()
+                    DragPanel.BackgroundImage.Dispose()
                     DragPanel.BackgroundImage = sourceImage
 
                     Core.ClassCreatorWindow.DragActivate(DragPanel, Me)

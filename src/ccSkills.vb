@@ -51,9 +51,9 @@ Public Class ccSkills
         If PreventUpdate = True Then
             Exit Sub
         End If
-        ' The skill is taken from the selected item rather than e.Index, and any change here
-        ' unchecks the same-named skill in the other list.
-        Dim Word As String = clb_TrainedSkills.GetItemText(clb_TrainedSkills.SelectedItem)
+        ' The skill is the item whose check changes, e.Index, and any change here unchecks the
+        ' same-named skill in the other list.
+        Dim Word As String = clb_TrainedSkills.GetItemText(clb_TrainedSkills.Items(e.Index))
         Dim index As Integer
         ' index tracks the position in Items; only the first match is cleared.
         For Each item As Object In clb_AutoSkills.Items
@@ -70,7 +70,7 @@ Public Class ccSkills
         If PreventUpdate = True Then
             Exit Sub
         End If
-        Dim Word As String = clb_AutoSkills.GetItemText(clb_AutoSkills.SelectedItem)
+        Dim Word As String = clb_AutoSkills.GetItemText(clb_AutoSkills.Items(e.Index))
         Dim index As Integer
         For Each item As Object In clb_TrainedSkills.Items
             If item = Word Then

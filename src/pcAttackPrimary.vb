@@ -92,6 +92,7 @@ Public Class pcAttackPrimary
         If tHitHelper.HitText.Length > 0 Then
             txt_HitDetails.Text = tHitHelper.HitText
         End If
+        tHitHelper.Dispose()
     End Sub
 
     Private Sub cb_AttackType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_AttackType.SelectedIndexChanged
@@ -779,6 +780,7 @@ Public Class pcAttackPrimary
                     ClassmodifierSustain_Effect = tEffect
             End Select
         End If
+        tCMH.Dispose()
 
     End Sub
 End Class

@@ -60,5 +60,9 @@ Public Class WebsiteTests
         server.Close()
         Assert.Equal("Upload Successful", UW.lbl_ProgressText.Text)
         Assert.Contains("<txt_Name>Warlord</txt_Name>", IO.File.ReadAllText(IO.Path.Combine(store, "tester - Warlord.xml")))
+        ' The package carries the class page as character data.
+        Dim package As New XMLHandler
+        package.CompileClassUploadPackage(UW.XML, "<p>A & B</p>", "tester", "tester@example.org", "secret")
+        Assert.Contains("<content><![CDATA[<p>A & B</p>]]></content>", package.XML)
     End Sub
 End Class
