@@ -30,12 +30,13 @@ Public Class PowerCardCreatorTests
         Dim template = TempFile(".4ect")
         IO.File.WriteAllText(template, "<p>[pg_Name] on a custom card</p>")
         IO.File.WriteAllText(IO.Path.ChangeExtension(template, ".css"), ".custom {color: navy;}")
-        Dim card As String = Core.PowerXMLToPowerCardHTML(SavedPower("Fire Burst", "Encounter"), template)
+        Dim power = SavedPower("Fire Burst", "Encounter")
+        Dim card As String = Core.PowerXMLToPowerCardHTML(power, template)
         Assert.Contains("<style>.custom {color: navy;}</style>", card)
         Assert.Contains("<p>Fire Burst on a custom card</p>", card)
         ' A template whose stylesheet is gone gives no card.
         IO.File.Delete(IO.Path.ChangeExtension(template, ".css"))
-        Assert.Null(Core.PowerXMLToPowerCardHTML(SavedPower("Fire Burst", "Encounter"), template))
+        Assert.Null(Core.PowerXMLToPowerCardHTML(power, template))
     End Sub
 
     <Fact>
