@@ -84,8 +84,8 @@ Module Core
     ''' </summary>
     Public Function CRtoBR(ByVal text As String) As String
         text = text.Replace(vbCrLf, "<br />")
-        text = text.Replace(Chr(13), "<br />")
-        text = text.Replace(Chr(10), "<br />")
+        text = text.Replace(vbCr, "<br />")
+        text = text.Replace(vbLf, "<br />")
         Return text
     End Function
     ''' <summary>

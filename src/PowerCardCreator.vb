@@ -48,8 +48,8 @@ Public Class PowerCardCreator
         hovername = xmlh.GetDataStringForControl("Name", l)
         l.Name = "lbl_Usage"
         Dim Usage As String = xmlh.GetDataStringForControl("Name", l)
-        ' Chr(13) puts the hover name on the line above the name.
-        l.Text = hovername & Chr(13) & name
+        ' vbCr puts the hover name on the line above the name.
+        l.Text = hovername & vbCr & name
         l.AutoSize = False
         l.TextAlign = ContentAlignment.MiddleCenter
         l.Height = 40
@@ -110,7 +110,7 @@ FETCHED_POWER_ERROR:
                     ' Drops the trailing ", " separator, so "a.4ep, b.4ep, " becomes "a.4ep,
                     ' b.4ep".
                     errs = errs.Substring(0, errs.Length - 2)
-                    MsgBox("The following Power(s) failed to load: " & Chr(13) & errs, MsgBoxStyle.Critical, Core.Application.Name)
+                    MsgBox("The following Power(s) failed to load: " & vbCr & errs, MsgBoxStyle.Critical, Core.Application.Name)
                 End If
             End With
         End If

@@ -13,9 +13,9 @@ Public Class NewVersionDialog
             changelog &= line & vbNewLine
             line = s.ReadLine()
         End While
-        ' Drops the last vbNewLine (two characters), so at least one changelog line must follow
+        ' Drops the last vbNewLine, so at least one changelog line must follow
         ' the version line.
-        txt_Changelog.Text = changelog.Substring(0, changelog.Length - 2)
+        txt_Changelog.Text = changelog.Substring(0, changelog.Length - vbNewLine.Length)
         'Select and not have an scroll
         txt_Changelog.Select(0, 0)
     End Sub

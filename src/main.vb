@@ -33,7 +33,7 @@ Public Class Main
         If Command.Length > 0 Then
             'The command contains the file path. Figure out the file format and open it up
 
-            Dim TheFilePath As String = Command.Replace(Chr(34), "")
+            Dim TheFilePath As String = Command.Replace(ControlChars.Quote, "")
             ' Command is the whole argument text, so quotes around a path with spaces are
             ' stripped. ToLower matches the extension regardless of case, and any other extension
             ' opens nothing.

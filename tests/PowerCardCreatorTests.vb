@@ -11,7 +11,7 @@ Public Class PowerCardCreatorTests
         Prepare()
         Dim file = SavedPower("Fire Burst", "Encounter")
         Dim tile = Core.PowerCardCreatorWindow.CreateFetchedPowerControl(file)
-        Assert.Equal("Wizard Attack 1" & Chr(13) & "Fire Burst", tile.Text)
+        Assert.Equal("Wizard Attack 1" & vbCr & "Fire Burst", tile.Text)
         Assert.Equal(Drawing.ColorTranslator.FromHtml(_4eClassCreator.My.Settings.UIEncounterAndDailyColor), tile.BackColor)
         Dim daily = Core.PowerCardCreatorWindow.CreateFetchedPowerControl(SavedPower("Brute Strike", "Daily"))
         Assert.Equal(tile.BackColor, daily.BackColor)
