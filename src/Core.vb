@@ -289,8 +289,7 @@ Module Core
             theHTML = My.Resources.powercardtemplate_html
             theCSS = My.Resources.powercardtemplate_css
         Else
-            Dim tempfile As String = templatename
-            theHTML = GrabTextFromFile(tempfile)
+            theHTML = GrabTextFromFile(templatename)
             theCSS = GrabTextFromFile(GetCSSFileName(templatename))
         End If
         Dim html_start As String = "<html><head><style>" & theCSS & "</style></head><body><table  style='width:60mm;height:50.5mm; table-layout:fixed;padding:2pt; border:1px solid #eeeeee; ' border='0px solid black' cellspacing='0' cellpadding='0' width=""66px"" ><tr><td>"

@@ -81,9 +81,7 @@ Public Class HTMLHandler
     Private Sub ProcessStyles()
         Try
             Styles.Clear()
-            Const tg1 As String = "<style"
-            Const tg2 As String = "</style>"
-            Dim InnerStyle = GetInnerText(tg1, tg2)
+            Dim InnerStyle = GetInnerText("<style", "</style>")
             ' Take it line by line and prepare a style structure for each result.
             Dim regEx As New Regex("^(.+?)\s+?{(.+?)}", RegexOptions.Multiline)
             Dim m As Match = regEx.Match(InnerStyle)
@@ -112,8 +110,7 @@ Public Class HTMLHandler
     Public Function GetInlineCSSHTML() As String
         Dim FinalHTML As String = ""
         Try
-            Const tg1 As String = "<body>"
-            FinalHTML = GetInnerText(tg1, "</body>")
+            FinalHTML = GetInnerText("<body>", "</body>")
             Dim i As Integer
             i = FinalHTML.IndexOf("class=")
             While i >= 0

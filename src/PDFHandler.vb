@@ -84,14 +84,12 @@ Public Class PDFHandler
         ' Disposing the form's graphics finishes the form, so it can be drawn onto the page.
         gfx.Dispose()
 
-        Dim i As Integer = 0
         Dim c2 As Integer = 0
         Dim x As Integer
         Dim y As Integer
 
         For c2 = 0 To 8
             actualgfx.DrawImage(Save, Margins.Width + x * (Save.Width + 2), Margins.Height + y * (Save.Height + 2))
-            i += 1
             x += 1
             If (x > 2) Then
                 x = 0

@@ -271,7 +271,6 @@ Public Class PowerCreator
     Private Sub SavePowerAsImage(ByVal imgf As System.Drawing.Imaging.ImageFormat)
         Dim sfd As New SaveFileDialog
         Dim strImageSuffix As String = ""
-        Dim strImageFormat As String = imgf.ToString
 
         ' Selects on the format's name, so only Bmp and Png get a filter and extension; any other
         ' format leaves both empty.

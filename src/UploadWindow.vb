@@ -50,9 +50,7 @@ Public Class UploadWindow
             lbl_ProgressText.Text = "Preparing to send..."
             pb_Progress.Value = 6
 
-            Dim bXML() As Byte
-            ReDim bXML(XMLReader.XML.Length - 1)
-            bXML = System.Text.Encoding.UTF8.GetBytes(XMLReader.XML)
+            Dim bXML() As Byte = System.Text.Encoding.UTF8.GetBytes(XMLReader.XML)
 
             ' Create the memory stream.
             Dim ms As New MemoryStream

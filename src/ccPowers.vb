@@ -19,8 +19,6 @@ Public Class ccPowers
             Exit Sub
         End If
 
-        Dim LastPosition As Integer = 0
-
         ' Each pass reloads the card's XML only to read its frequency; the card's stored XML is
         ' not changed.
         For Each Power As ccPowers_PowerControl In flp_Powers.Controls
@@ -469,8 +467,6 @@ Public Class ccPowers_PowerControl
         If Me.IsActive Then
             Me.IsActive = False
 
-            Dim sr As Rectangle = wb_Power.Document.Body.ScrollRectangle
-
             Me.Height = 36
             Me.ExpandMenu.Text = "Expand"
 
@@ -498,7 +494,6 @@ Public Class ccPowers_PowerControl
                 If e.Button = Windows.Forms.MouseButtons.Left And Core.ClassCreatorWindow.DragTimer.Enabled = False Then
                     ' Create a new temporary panel
                     Dim DragPanel As New PictureBox
-                    Dim DragTimer As New Timer
 
                     DragPanel.Width = Me.Width
                     DragPanel.Padding = New Padding(0, 0, 0, 0)
@@ -511,13 +506,6 @@ Public Class ccPowers_PowerControl
                     ' The order of this pair must match the reads in
                     ' ccPowers.flp_Powers_MouseDown: document text first, XML second.
                     DragPanel.Tag = New String(1) {Me.wb_Power.DocumentText, Me._XML}
-
-                    Dim pnlRect As Rectangle = Me.Bounds
-                    Dim pnlLoc As Point = pnlRect.Location
-                    pnlLoc.X -= 3
-                    pnlLoc.Y -= 3
-                    Dim pnlRect2 As Rectangle = New Rectangle(pnlLoc, Me.Size)
-
 
                     Dim g As Graphics = Graphics.FromImage(sourceImage)
                     ' The drag image is copied from the screen pixels at the card's position, so
