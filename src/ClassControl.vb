@@ -8,7 +8,7 @@ Public Class ClassControl
     ''' Zero means expanded; otherwise it holds the height to restore when the section is expanded
     ''' again.
     ''' </summary>
-    Public isActive As Integer
+    Public ExpandedHeight As Integer
     Public isDisabled As Boolean
     Public AlwaysShow As Boolean
     Public RequiresControl As String
@@ -20,13 +20,13 @@ Public Class ClassControl
     End Sub
 
     Public Sub ToggleActive()
-        If isActive = 0 Then
-            isActive = Me.Height
+        If ExpandedHeight = 0 Then
+            ExpandedHeight = Me.Height
             ' Collapsed height is the title bar plus 4 for borders, e.g. 32 + 4 = 36.
             Me.Height = pn_TitleBar.Height + 4
         Else
-            Me.Height = isActive
-            isActive = 0
+            Me.Height = ExpandedHeight
+            ExpandedHeight = 0
         End If
     End Sub
 

@@ -202,22 +202,22 @@ Public Class ClassCreator
     Private Sub HTMLToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HTMLToolStripMenuItem.Click
         If 1 = 1 Then
             Dim typename As String = ""
-            Dim type0 As String = ""
+            Dim extension As String = ""
             Dim sfd As New SaveFileDialog
             sfd.Filter = "Webpage (*.html)|*.html"
             Select Case "HTML"
                 Case "HTML"
-                    type0 = "html"
+                    extension = "html"
                     typename = "Web Page (*.html)|*.html"
                 Case "PDF"
-                    type0 = "pdf"
+                    extension = "pdf"
                     typename = "PDF File (*.pdf)|*.pdf"
                 Case "Text"
-                    type0 = "txt"
+                    extension = "txt"
                     typename = "Text File (*.txt)|*.txt"
             End Select
             sfd.Filter = typename & "|" & sfd.Filter
-            sfd.FileName = Core.CreateValidFileName(Core.GetGlobalStringOfClassControl("General")) & "." & type0
+            sfd.FileName = Core.CreateValidFileName(Core.GetGlobalStringOfClassControl("General")) & "." & extension
 
             Dim DialogResult As System.Windows.Forms.DialogResult = sfd.ShowDialog
             If sfd.FileName.Length > 0 And DialogResult = Windows.Forms.DialogResult.OK Then

@@ -246,24 +246,24 @@ Module Core
     ''' </summary>
     Public Function ImageFromHTML(ByVal tHTML As String) As Image
         'First turn the HTML into something beautiful
-        Dim cp As New WebBrowser
+        Dim browser As New WebBrowser
         Dim bm As Bitmap
-        cp.DocumentText = tHTML
-        cp.Document.Write(tHTML)
-        Dim total As Rectangle = cp.Document.Body.ScrollRectangle
-        cp.Height = total.Height + 24
-        cp.Width = total.Width + 24
-        bm = New Bitmap(cp.Width, cp.Height)
+        browser.DocumentText = tHTML
+        browser.Document.Write(tHTML)
+        Dim total As Rectangle = browser.Document.Body.ScrollRectangle
+        browser.Height = total.Height + 24
+        browser.Width = total.Width + 24
+        bm = New Bitmap(browser.Width, browser.Height)
         bm.SetResolution(72, 72)
-        cp.DrawToBitmap(bm, New Rectangle(0, 0, cp.Width, cp.Height))
+        browser.DrawToBitmap(bm, New Rectangle(0, 0, browser.Width, browser.Height))
         'Then copy it onto a smaller bitmap to get rid of the surrounding whitespace
-        Dim bmRes As New Bitmap(cp.Width - 44, cp.Height - 54)
+        Dim bmRes As New Bitmap(browser.Width - 44, browser.Height - 54)
         bmRes.SetResolution(72, 72)
         Dim g As Graphics = Graphics.FromImage(bmRes)
         g.DrawImageUnscaled(bm, New Point(-10, -15))
         g.Dispose()
         bm.Dispose()
-        cp.Dispose()
+        browser.Dispose()
         Return bmRes
     End Function
     ''' <summary>

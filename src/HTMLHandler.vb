@@ -144,9 +144,9 @@ Public Class HTMLHandler
                             End If
                         Next
                     Next
-                    Dim tst As New _structStyle
-                    tst.Style = newStyle
-                    newStyle = StyleToInlineStyle(tst)
+                    Dim combinedStyle As New _structStyle
+                    combinedStyle.Style = newStyle
+                    newStyle = StyleToInlineStyle(combinedStyle)
                 End If
                 ' This removes the whole attribute. For class="a b" at i=3, t=13, so 11 characters
                 ' go, including the closing quote.

@@ -42,9 +42,9 @@ Public Class PDFHandler
     Public Function WinFormToXForm(WinForm As Control) As XForm
         'Copy every relevent element from the WinForm to the XForm
         'XForm intializertion:
-        Dim Save As New XForm(PDF, New XSize(XUnit.FromMillimeter(PageSizeWithMargin.Width / 8.7), XUnit.FromMillimeter(PageSizeWithMargin.Height / 8.7)))
+        Dim CapturedForm As New XForm(PDF, New XSize(XUnit.FromMillimeter(PageSizeWithMargin.Width / 8.7), XUnit.FromMillimeter(PageSizeWithMargin.Height / 8.7)))
 
-        Dim gfx As XGraphics = XGraphics.FromForm(Save)
+        Dim gfx As XGraphics = XGraphics.FromForm(CapturedForm)
         ' The form is drawn onto its own new page nine times, as three columns by three rows with
         ' 2 units between copies.
         Dim page As PdfPage = PDF.AddPage()
@@ -53,13 +53,13 @@ Public Class PDFHandler
 
         'Background
         Dim col As Color = ColorTranslator.FromHtml("#F3F4F9")
-        gfx.DrawRectangle(New XSolidBrush(XColor.FromArgb(col.ToArgb())), New XRect(0, 0, Save.PixelWidth, Save.PixelHeight))
+        gfx.DrawRectangle(New XSolidBrush(XColor.FromArgb(col.ToArgb())), New XRect(0, 0, CapturedForm.PixelWidth, CapturedForm.PixelHeight))
 
         'Box close
         Dim Origin As Integer = 8
         ' White box inset by Origin on every side, leaving an 8-unit border of the background
         ' colour.
-        gfx.DrawRectangle(XBrushes.White, New XRect(Origin, Origin, Save.PixelWidth - Origin * 2, Save.PixelHeight - Origin * 2))
+        gfx.DrawRectangle(XBrushes.White, New XRect(Origin, Origin, CapturedForm.PixelWidth - Origin * 2, CapturedForm.PixelHeight - Origin * 2))
 
         Dim element As Control
         ' Only controls whose type is exactly Label are drawn. Their Location is used as the text
@@ -84,12 +84,12 @@ Public Class PDFHandler
         ' Disposing the form's graphics finishes the form, so it can be drawn onto the page.
         gfx.Dispose()
 
-        Dim c2 As Integer = 0
+        Dim copy As Integer = 0
         Dim x As Integer
         Dim y As Integer
 
-        For c2 = 0 To 8
-            actualgfx.DrawImage(Save, Margins.Width + x * (Save.Width + 2), Margins.Height + y * (Save.Height + 2))
+        For copy = 0 To 8
+            actualgfx.DrawImage(CapturedForm, Margins.Width + x * (CapturedForm.Width + 2), Margins.Height + y * (CapturedForm.Height + 2))
             x += 1
             If (x > 2) Then
                 x = 0
@@ -97,7 +97,7 @@ Public Class PDFHandler
             End If
         Next
         actualgfx.Dispose()
-        Return Save
+        Return CapturedForm
     End Function
     Public Sub BuildPDF()
         Dim page As PdfPage = PDF.AddPage

@@ -4,7 +4,7 @@ Partial Public Class PowerControl
     ''' <summary>
     ''' Zero while expanded; while collapsed, the height to restore.
     ''' </summary>
-    Public isActive As Integer
+    Public ExpandedHeight As Integer
 
     Public isDisabled As Boolean
     Public AlwaysShow As Boolean
@@ -18,13 +18,13 @@ Partial Public Class PowerControl
     End Sub
 #Region "Control Events"
     Public Sub ToggleActive()
-        If Me.isActive = 0 Then
-            Me.isActive = Height
+        If Me.ExpandedHeight = 0 Then
+            Me.ExpandedHeight = Height
             ' Four extra pixels allow for the borders.
             Me.Height = Me.pn_TitleBar.Height + 4
         Else
-            Me.Height = Me.isActive
-            Me.isActive = 0
+            Me.Height = Me.ExpandedHeight
+            Me.ExpandedHeight = 0
         End If
     End Sub
     ''' <summary>

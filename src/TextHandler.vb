@@ -25,17 +25,17 @@ Public Class TextHandler
     ''' Adds the hard coded text.
     ''' </summary>
     Public Sub BuildText()
-        Dim Temp As String
+        Dim PowerXML As String
         Dim Template As String
         Dim Handler As XMLHandler
         Dim PowerControl As PowerControl
-        For Each Temp In Elements
+        For Each PowerXML In Elements
             ' Reloaded per element so each power fills a fresh template.
             Template = My.Resources.texttemplate
             RegisterPowerControls()
 
             Handler = New XMLHandler
-            Handler.LoadXML(Temp)
+            Handler.LoadXML(PowerXML)
 
             ' On a load error the unfilled template is still appended.
             If Not Handler.LoadError Then

@@ -214,21 +214,21 @@ Public Class XMLHandler
     End Sub
 
     Sub AddControlDataArray(ByVal Control As CheckedListBox)
-        Dim newC As XmlElement
-        newC = XMLData.CreateElement(Control.Name)
+        Dim NewControl As XmlElement
+        NewControl = XMLData.CreateElement(Control.Name)
 
         Dim outstring As String = ""
 
-        Dim z As String
-        For Each z In Control.CheckedItems
-            outstring &= z & ", "
+        Dim Item As String
+        For Each Item In Control.CheckedItems
+            outstring &= Item & ", "
         Next
         If outstring.Length > 0 Then
             ' The final separator is dropped. For checked items "A" and "B" the text becomes
             ' "A, B".
-            newC.InnerText = outstring.Substring(0, outstring.Length - 2)
+            NewControl.InnerText = outstring.Substring(0, outstring.Length - 2)
         End If
-        XMLSubRoot.AppendChild(newC)
+        XMLSubRoot.AppendChild(NewControl)
     End Sub
 
     Function Commit(Optional filename As String = "") As String
@@ -311,10 +311,10 @@ Public Class XMLHandler
         Else
             Dim ArrayString As String = ControlRoot.InnerText
             ' Splitting "A, B" on the separator gives "A" and "B".
-            Dim DeString As String() = ArrayString.Split(New String() {", "}, StringSplitOptions.None)
+            Dim Items As String() = ArrayString.Split(New String() {", "}, StringSplitOptions.None)
             Dim ReturnList As List(Of String) = New List(Of String)
-            For Each strTest As String In DeString
-                ReturnList.Add(strTest)
+            For Each Item As String In Items
+                ReturnList.Add(Item)
             Next
             Return ReturnList
         End If

@@ -12,8 +12,8 @@ Public Class ccKeyAbilities
     Public Overrides Sub Init()
         Abilities = New String() {"Strength", "Constitution", "Dexterity", "Intelligence", "Wisdom", "Charisma"}
         Combos = New List(Of String)(New String() {"cb_PrimaryAbility", "cb_SecondaryAbility", "cb_TertiaryAbility"})
-        For Each cbX As String In Combos
-            With CType(Me.Controls.Find(cbX, False)(0), ComboBox)
+        For Each comboName As String In Combos
+            With CType(Me.Controls.Find(comboName, False)(0), ComboBox)
                 .Items.Add(My.Resources.Str_NoneSelected)
                 .Items.AddRange(Abilities)
             End With
@@ -77,8 +77,8 @@ Public Class ccKeyAbilities
         ' becomes "None". PreventUpdate keeps that reset from re-running the check when it fires
         ' this handler again.
         If Not PreventUpdate And sender.name <> "cb_PrimaryAbility" Then
-            For Each cbX As String In Combos
-                With CType(Me.Controls.Find(cbX, False)(0), ComboBox)
+            For Each comboName As String In Combos
+                With CType(Me.Controls.Find(comboName, False)(0), ComboBox)
                     If Not .Equals(sender) Then
                         If .Text = sender.Text Then
                             PreventUpdate = True

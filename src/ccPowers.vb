@@ -93,14 +93,14 @@ Public Class ccPowers
             Dim xml As New XMLHandler
             xml.LoadXML(power.XML)
 
-            Dim imprint As String = xml.GetPowerFrequency
+            Dim frequency As String = xml.GetPowerFrequency
 
             ' Class name and level are set on this local copy for rendering only; the card's
             ' stored XML is not reassigned.
             xml.SetPowerClassName(Core.GetGlobalStringOfClassControl("General"))
             xml.SetPowerLevel(Level)
 
-            If imprint = PowerFrequency Then
+            If frequency = PowerFrequency Then
 
                 temp += "<div class="""">"
 
@@ -254,8 +254,8 @@ Public Class ccPowers
     ''' </summary>
     Public Overrides Function ToXML(ByVal XMLBuilder As XMLHandler) As XMLHandler
         XMLBuilder.AddClassControl(Me.ccName)
-        For Each PowerControl As ccPowers_PowerControl In Me.flp_Powers.Controls
-            XMLBuilder.AddPowerControlData(PowerControl.XML)
+        For Each Power As ccPowers_PowerControl In Me.flp_Powers.Controls
+            XMLBuilder.AddPowerControlData(Power.XML)
         Next
         XMLBuilder.CommitClassControl()
 
@@ -300,7 +300,7 @@ Public Class ccPowers_PowerControl
     Private WithEvents pn_SideGrab As Panel
 
     Private WithEvents wb_Timer As Timer
-    Private IsActive As Boolean
+    Private IsExpanded As Boolean
     Private _XML As String
 
 
@@ -417,7 +417,7 @@ Public Class ccPowers_PowerControl
         If cc.Enabled Then
             ' A card that is expanded is collapsed first, so its height is not left sized for the
             ' old content.
-            If Me.IsActive Then
+            If Me.IsExpanded Then
                 Me.ToggleExpand()
             End If
             Me._XML = cc.GetPowerXML()
@@ -464,14 +464,14 @@ Public Class ccPowers_PowerControl
 
 
     Private Sub ToggleExpand()
-        If Me.IsActive Then
-            Me.IsActive = False
+        If Me.IsExpanded Then
+            Me.IsExpanded = False
 
             Me.Height = 36
             Me.ExpandMenu.Text = "Expand"
 
         Else
-            Me.IsActive = True
+            Me.IsExpanded = True
 
             Dim sr As Rectangle = wb_Power.Document.Body.ScrollRectangle
 

@@ -90,8 +90,8 @@ Public Class ccRole
 
         If (PreventUpdate = False) And (sender.Text <> "Choose an Option") Then
 
-            For Each combobox As String In Combos
-                Combo = CType(Me.Controls.Find(combobox, False)(0), ComboBox)
+            For Each comboName As String In Combos
+                Combo = CType(Me.Controls.Find(comboName, False)(0), ComboBox)
 
                 ' A role already held by another combo is refused by resetting the sender to its
                 ' placeholder, which the checks below know as unset.

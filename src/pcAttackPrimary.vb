@@ -9,7 +9,7 @@ Public Class pcAttackPrimary
     Private AttackStore As String
     Private TextOutput As Boolean
     Private DefaultDivider As String
-    Friend ClassModifierHit_Name, ClassModifierHit_Effect, ClassModifierMiss_Name, ClassmodifierMiss_Effect, ClassModifierEffect_Name, ClassmodifierEffect_Effect, ClassModifierSustain_Name, ClassmodifierSustain_Effect As String
+    Friend ClassModifierHit_Name, ClassModifierHit_Effect, ClassModifierMiss_Name, ClassModifierMiss_Effect, ClassModifierEffect_Name, ClassModifierEffect_Effect, ClassModifierSustain_Name, ClassModifierSustain_Effect As String
 
     Public Sub New()
         MyBase.New()
@@ -39,11 +39,11 @@ Public Class pcAttackPrimary
         ClassModifierHit_Name = ""
         ClassModifierHit_Effect = ""
         ClassModifierMiss_Name = ""
-        ClassmodifierMiss_Effect = ""
+        ClassModifierMiss_Effect = ""
         ClassModifierEffect_Name = ""
-        ClassmodifierEffect_Effect = ""
+        ClassModifierEffect_Effect = ""
         ClassModifierSustain_Name = ""
-        ClassmodifierSustain_Effect = ""
+        ClassModifierSustain_Effect = ""
     End Sub
 
     Private Sub tb_Attacks_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tb_Attacks.Scroll
@@ -198,7 +198,7 @@ Public Class pcAttackPrimary
         Dim tEffect As String = CRtoBR(txt_SustainEffect.Text)
         Dim tAction As String = cb_SustainAction.Text & " Action"
 
-        Dim tClassModifier As String = CRtoBR(ClassmodifierSustain_Effect)
+        Dim tClassModifier As String = CRtoBR(ClassModifierSustain_Effect)
         Dim tClassModifierName As String = CRtoBR(ClassModifierSustain_Name) & ": "
         Dim tClassModifierDivider As String = "<br>"
         ' The class modifier block and its divider are dropped whenever the modifier effect text
@@ -392,7 +392,7 @@ Public Class pcAttackPrimary
         End If
         tHit = CRtoBR(txt_Miss.Text)
         dHit = ":"
-        tClassModifier = CRtoBR(ClassmodifierMiss_Effect)
+        tClassModifier = CRtoBR(ClassModifierMiss_Effect)
         tClassModifierName = CRtoBR(ClassModifierMiss_Name) & ": "
 
         tClassModifierDivider = "<br>"
@@ -418,7 +418,7 @@ Public Class pcAttackPrimary
         'now, handle effect.
         tHit = CRtoBR(txt_Effect.Text)
 
-        tClassModifier = CRtoBR(ClassmodifierEffect_Effect)
+        tClassModifier = CRtoBR(ClassModifierEffect_Effect)
         tClassModifierName = CRtoBR(ClassModifierEffect_Name) & ": "
 
         tClassModifierDivider = "<br>"
@@ -598,7 +598,7 @@ Public Class pcAttackPrimary
         XMLBuilder.AddControlDataString(tTB)
 
         t2TB.Name = "MissEffect"
-        t2TB.Text = ClassmodifierMiss_Effect
+        t2TB.Text = ClassModifierMiss_Effect
         XMLBuilder.AddControlDataString(t2TB)
 
         XMLBuilder.AddControlDataValue(tb_Attacks)
@@ -609,7 +609,7 @@ Public Class pcAttackPrimary
         tTB.Text = ClassModifierEffect_Name
         XMLBuilder.AddControlDataString(tTB)
         t2TB.Name = "EffectEffect"
-        t2TB.Text = ClassmodifierEffect_Effect
+        t2TB.Text = ClassModifierEffect_Effect
         XMLBuilder.AddControlDataString(t2TB)
         If pcName = "Attack" Then
             XMLBuilder.AddControlDataString(cb_AttackType)
@@ -621,7 +621,7 @@ Public Class pcAttackPrimary
             tTB.Text = ClassModifierSustain_Name
             XMLBuilder.AddControlDataString(tTB)
             t2TB.Name = "SustainEffect"
-            t2TB.Text = ClassmodifierSustain_Effect
+            t2TB.Text = ClassModifierSustain_Effect
             XMLBuilder.AddControlDataString(t2TB)
 
             XMLBuilder.CommitPowerControl()
@@ -672,7 +672,7 @@ Public Class pcAttackPrimary
         ClassModifierMiss_Name = tTB.Text
         t2TB.Name = "MissEffect"
         t2TB.Text = XMLBuilder.GetDataStringForControl(pcName, t2TB)
-        ClassmodifierMiss_Effect = t2TB.Text
+        ClassModifierMiss_Effect = t2TB.Text
 
         ' Setting Value in code does not raise Scroll, so the count label is updated by hand on
         ' the next line.
@@ -686,7 +686,7 @@ Public Class pcAttackPrimary
         ClassModifierEffect_Name = tTB.Text
         t2TB.Name = "EffectEffect"
         t2TB.Text = XMLBuilder.GetDataStringForControl(pcName, t2TB)
-        ClassmodifierEffect_Effect = t2TB.Text
+        ClassModifierEffect_Effect = t2TB.Text
 
         ' This is restored late because its CheckedChanged handler enables or disables half the
         ' panel. The handler does not fire when the value is unchanged, which is why
@@ -707,7 +707,7 @@ Public Class pcAttackPrimary
             ClassModifierSustain_Name = tTB.Text
             t2TB.Name = "SustainEffect"
             t2TB.Text = XMLBuilder.GetDataStringForControl(pcName, t2TB)
-            ClassmodifierSustain_Effect = t2TB.Text
+            ClassModifierSustain_Effect = t2TB.Text
 
         Else
             Dim isDisabled As New Button
@@ -750,13 +750,13 @@ Public Class pcAttackPrimary
                 tCMH.ModifierData_Effect = ClassModifierHit_Effect
             Case "Miss"
                 tCMH.ModifierData_Name = ClassModifierMiss_Name
-                tCMH.ModifierData_Effect = ClassmodifierMiss_Effect
+                tCMH.ModifierData_Effect = ClassModifierMiss_Effect
             Case "Effect"
                 tCMH.ModifierData_Name = ClassModifierEffect_Name
-                tCMH.ModifierData_Effect = ClassmodifierEffect_Effect
+                tCMH.ModifierData_Effect = ClassModifierEffect_Effect
             Case "Sustain"
                 tCMH.ModifierData_Name = ClassModifierSustain_Name
-                tCMH.ModifierData_Effect = ClassmodifierSustain_Effect
+                tCMH.ModifierData_Effect = ClassModifierSustain_Effect
         End Select
 
         tCMH.ShowDialog()
@@ -771,13 +771,13 @@ Public Class pcAttackPrimary
                     ClassModifierHit_Effect = tEffect
                 Case "Miss"
                     ClassModifierMiss_Name = tName
-                    ClassmodifierMiss_Effect = tEffect
+                    ClassModifierMiss_Effect = tEffect
                 Case "Effect"
                     ClassModifierEffect_Name = tName
-                    ClassmodifierEffect_Effect = tEffect
+                    ClassModifierEffect_Effect = tEffect
                 Case "Sustain"
                     ClassModifierSustain_Name = tName
-                    ClassmodifierSustain_Effect = tEffect
+                    ClassModifierSustain_Effect = tEffect
             End Select
         End If
         tCMH.Dispose()
