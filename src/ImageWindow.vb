@@ -6,7 +6,7 @@ Imports System.Windows.Forms
 Public Class ImageWindow
 
     Private Sub CopyAndCloseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyAndCloseToolStripMenuItem.Click
-        Clipboard.SetImage(pb_ImagePreview.Image)
+        Clipboard.SetImage(New Bitmap(pb_ImagePreview.Image))
         Me.Close()
     End Sub
 
